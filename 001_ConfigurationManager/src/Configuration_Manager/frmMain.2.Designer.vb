@@ -1,0 +1,82 @@
+Namespace Configuration_Manager
+    Partial Class frmMain
+        Inherits System.Windows.Forms.Form
+
+        Friend WithEvents StatusMain As System.Windows.Forms.StatusStrip
+        Friend WithEvents mnuMain As System.Windows.Forms.MenuStrip
+        Friend WithEvents mnuFile As System.Windows.Forms.ToolStripMenuItem
+        Friend WithEvents mnuFileSave As System.Windows.Forms.ToolStripMenuItem
+        Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+        Friend WithEvents mnuFileExit As System.Windows.Forms.ToolStripMenuItem
+        Friend WithEvents tbMail As System.Windows.Forms.ToolStrip
+        Friend WithEvents mnuOptions As System.Windows.Forms.ToolStripMenuItem
+        Friend WithEvents mnuOptionsMailboxAdd As System.Windows.Forms.ToolStripMenuItem
+        Friend WithEvents mnuOptionsMailboxRemove As System.Windows.Forms.ToolStripMenuItem
+        Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+        Friend WithEvents mnuOptionsTaskAdd As System.Windows.Forms.ToolStripMenuItem
+        Friend WithEvents mnuOptionsTaskRemove As System.Windows.Forms.ToolStripMenuItem
+        Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+        Friend WithEvents mnuOptionsService As System.Windows.Forms.ToolStripMenuItem
+        Friend WithEvents mnuHelp As System.Windows.Forms.ToolStripMenuItem
+        Friend WithEvents mnuHelpHelp As System.Windows.Forms.ToolStripMenuItem
+        Friend WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
+        Friend WithEvents mnuHelpAbout As System.Windows.Forms.ToolStripMenuItem
+        Friend WithEvents tbSave As System.Windows.Forms.ToolStripButton
+        Friend WithEvents ToolStripSeparator6 As System.Windows.Forms.ToolStripSeparator
+        Friend WithEvents tbMailboxAdd As System.Windows.Forms.ToolStripButton
+        Friend WithEvents tbMailboxRemove As System.Windows.Forms.ToolStripButton
+        Friend WithEvents ToolStripSeparator7 As System.Windows.Forms.ToolStripSeparator
+        Friend WithEvents tbTaskAdd As System.Windows.Forms.ToolStripButton
+        Friend WithEvents tbTaskRemove As System.Windows.Forms.ToolStripButton
+        Friend WithEvents ToolStripSeparator8 As System.Windows.Forms.ToolStripSeparator
+        Friend WithEvents ilMain As System.Windows.Forms.ImageList
+        Friend WithEvents StatusMainLabel As System.Windows.Forms.ToolStripStatusLabel
+        Friend WithEvents StatusRW As System.Windows.Forms.ToolStripStatusLabel
+        Friend WithEvents FolderBrowserDialog As System.Windows.Forms.FolderBrowserDialog
+        Friend WithEvents mnuOptionsMailboxRename As System.Windows.Forms.ToolStripMenuItem
+        Friend WithEvents fWatchLogfile As System.IO.FileSystemWatcher
+        Friend WithEvents ilStatus As System.Windows.Forms.ImageList
+        Friend WithEvents tmrRefresh As System.Windows.Forms.Timer
+        Friend WithEvents myHelp As System.Windows.Forms.HelpProvider
+        Friend WithEvents LogdirWatcher As System.IO.FileSystemWatcher
+        Friend WithEvents mnuOptionsTaskRename As System.Windows.Forms.ToolStripMenuItem
+        Friend WithEvents mnuHelpWebUpdate As System.Windows.Forms.ToolStripMenuItem
+        Friend WithEvents mnuHelpCheckNow As System.Windows.Forms.ToolStripMenuItem
+        Friend WithEvents mnuHelpAutoCheck As System.Windows.Forms.ToolStripMenuItem
+        Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+        Friend WithEvents navMain As ComponentFactory.Krypton.Navigator.KryptonNavigator
+        Friend WithEvents navStatus As ComponentFactory.Krypton.Navigator.KryptonPage
+        Friend WithEvents navPrefs As ComponentFactory.Krypton.Navigator.KryptonPage
+        Friend WithEvents navMailboxes As ComponentFactory.Krypton.Navigator.KryptonPage
+        Friend WithEvents navStatusMain As ComponentFactory.Krypton.Navigator.KryptonNavigator
+        Friend WithEvents navStatusLogviewer As ComponentFactory.Krypton.Navigator.KryptonPage
+        Friend WithEvents navStatusStats As ComponentFactory.Krypton.Navigator.KryptonPage
+        Friend WithEvents navStatusDatabase As ComponentFactory.Krypton.Navigator.KryptonPage
+        Friend WithEvents lblTotal As ComponentFactory.Krypton.Toolkit.KryptonLabel
+        Friend WithEvents lblProcessed As ComponentFactory.Krypton.Toolkit.KryptonLabel
+        Friend WithEvents lblUptime As ComponentFactory.Krypton.Toolkit.KryptonLabel
+        Friend WithEvents Label4 As ComponentFactory.Krypton.Toolkit.KryptonLabel
+        Friend WithEvents Label3 As ComponentFactory.Krypton.Toolkit.KryptonLabel
+        Friend WithEvents lblOutlook As System.Windows.Forms.Label
+        Friend WithEvents lblService As System.Windows.Forms.Label
+        Friend WithEvents KryptonLabel2 As ComponentFactory.Krypton.Toolkit.KryptonLabel
+        Friend WithEvents KryptonLabel1 As ComponentFactory.Krypton.Toolkit.KryptonLabel
+        Friend WithEvents cmdStartStopService As ComponentFactory.Krypton.Toolkit.KryptonButton
+        Friend WithEvents ToolStrip1 As System.Windows.Forms.ToolStrip
+        Friend WithEvents ToolStripLabel1 As System.Windows.Forms.ToolStripLabel
+        Friend WithEvents cmbLogfiles As System.Windows.Forms.ToolStripComboBox
+        Friend WithEvents ToolStripLabel2 As System.Windows.Forms.ToolStripLabel
+        Friend WithEvents cmbViewLog As System.Windows.Forms.ToolStripComboBox
+        Friend WithEvents ToolStripLabel3 As System.Windows.Forms.ToolStripLabel
+        Friend WithEvents KryptonNavigator1 As ComponentFactory.Krypton.Navigator.KryptonNavigator
+        Friend WithEvents navLogviewerPage As ComponentFactory.Krypton.Navigator.KryptonPage
+        Friend WithEvents lvStats As System.Windows.Forms.ListView
+        Friend WithEvents ColumnHeader1 As System.Windows.Forms.ColumnHeader
+        Friend WithEvents ColumnHeader2 As System.Windows.Forms.ColumnHeader
+        Friend WithEvents ColumnHeader3 As System.Windows.Forms.ColumnHeader
+        Friend WithEvents ColumnHeader4 As System.Windows.Forms.ColumnHeader
+        Friend WithEvents ColumnHeader6 As System.Windows.Forms.ColumnHeader
+        Friend WithEvents chkRefreshStats As System.Windows.Forms.CheckBox
+
+    End Class
+End Namespace
