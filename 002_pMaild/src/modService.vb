@@ -161,10 +161,10 @@ ErrHandler:
 
         For intTaskCount = 1 To gTasks.Count
 
-            If gTasks.Item(intTaskCount).Scheduled() Then
+            If gTasks.Item(intTaskCount).intEnabled Then
 
-                My.Computer.Registry.SetValue("SOFTWARE\" & gInfo.Company & "\" & gInfo.ProductNameShort & "\STAT_TASKS_LIVE\" & gTasks.Item(intTaskCount).Mailbox & "_" & gTasks.Item(intTaskCount).Name, "IsProcessing", "0")
-                My.Computer.Registry.SetValue("SOFTWARE\" & gInfo.Company & "\" & gInfo.ProductNameShort & "\STAT_TASKS_LIVE\" & gTasks.Item(intTaskCount).Mailbox & "_" & gTasks.Item(intTaskCount).Name, "LastRun", "0")
+                My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\" & gInfo.Company & "\" & gInfo.ProductNameShort & "\STAT_TASKS_LIVE\" & gTasks.Item(intTaskCount).strMailbox & "_" & gTasks.Item(intTaskCount).strName, "IsProcessing", "0")
+                My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\" & gInfo.Company & "\" & gInfo.ProductNameShort & "\STAT_TASKS_LIVE\" & gTasks.Item(intTaskCount).strMailbox & "_" & gTasks.Item(intTaskCount).strName, "LastRun", "0")
 
             End If
 
@@ -193,11 +193,11 @@ ErrHandler:
 
         If Not bImmediate Then
             'call spawning process might still need it -wait for the timeout
-            LogMessage("Outlook still active.  " & My.Computer.Registry.GetValue("SOFTWARE\" & gInfo.Company & "\" & gInfo.ProductNameShort, "OlkTimeoutSeconds", "10") & " seconds timeout before termination.", "I")
+            LogMessage("Outlook still active.  " & My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\" & gInfo.Company & "\" & gInfo.ProductNameShort, "OlkTimeoutSeconds", "10") & " seconds timeout before termination.", "I")
 
             ' A non-numeric OlkTimeoutSeconds makes CShort raise, which jumps to the handler and
             ' skips the kill.
-            While ((DateDiff(DateInterval.Second, startTime, Date.Now) < CShort(My.Computer.Registry.GetValue("SOFTWARE\" & gInfo.Company & "\" & gInfo.ProductNameShort, "OlkTimeoutSeconds", "10"))) And (processCount.Length > 0))
+            While ((DateDiff(DateInterval.Second, startTime, Date.Now) < CShort(My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\" & gInfo.Company & "\" & gInfo.ProductNameShort, "OlkTimeoutSeconds", "10"))) And (processCount.Length > 0))
                 System.Windows.Forms.Application.DoEvents()
                 Threading.Thread.Sleep(1000)
                 processCount = Process.GetProcessesByName("OUTLOOK")
@@ -291,7 +291,7 @@ ErrHandler:
 
 		If gOutlookLogon Then Return True
 
-        LogMessage("Logging on to: " & gMailboxes.Item(gActiveMailboxIndex).Name & " (" & gMailboxes.Item(gActiveMailboxIndex).Profile & ")", "I")
+        LogMessage("Logging on to: " & gMailboxes.Item(gActiveMailboxIndex).strName & " (" & gMailboxes.Item(gActiveMailboxIndex).strOutlookProfile & ")", "I")
 
         oOutlook = Nothing
         oOutlook = CreateObject("Outlook.Application")
@@ -305,7 +305,7 @@ ErrHandler:
 		gStartMonitor = True
 
 		' No password, no profile dialog, new session.
-		oNs.Logon(gMailboxes.Item(gActiveMailboxIndex).Profile, , False, True)
+		oNs.Logon(gMailboxes.Item(gActiveMailboxIndex).strOutlookProfile, , False, True)
 
 		gOutlookLogonDone = True
 		gStartMonitor = False
@@ -381,14 +381,14 @@ ErrHandler:
         Dim i As Integer
 
         For i = 1 To gTasks.Count
-            If gTasks.Item(i).Mailbox = gMailboxes.Item(MailboxIndex).Name Then
-                If gTasks.Item(i).Scheduled Then
+            If gTasks.Item(i).strMailbox = gMailboxes.Item(MailboxIndex).strName Then
+                If gTasks.Item(i).intEnabled Then
                     Return True
                 End If
             End If
         Next
 
-        LogMessage("No scheduled tasks on mailbox " & gMailboxes.Item(gActiveMailboxIndex).Name & ".  Skipping.", "W")
+        LogMessage("No scheduled tasks on mailbox " & gMailboxes.Item(gActiveMailboxIndex).strName & ".  Skipping.", "W")
 
         Return False
 
@@ -696,7 +696,7 @@ ErrHandler:
         ' or the handler turns logging off.
         strResult = dblogDatabase.Query("insert into " & gInfo.LogTable & " values(" & "'" & Date.Now() & "','" &
                                         Replace(gActiveMailbox, "'", "''") & "','" &
-                                        Replace(CStr(gTasks.Item(gActiveTask).Name), "'", "''") & "','" &
+                                        Replace(CStr(gTasks.Item(gActiveTask).strName), "'", "''") & "','" &
                                         strFunction & "','" &
                                         Replace(gCurrentFolder, "'", "''") & "','" &
                                         Replace(strSenderName, "'", "''") & "','" &
@@ -767,26 +767,25 @@ ErrHandler:
 
     ''' <summary>
     ''' Does nothing unless the task has Extended enabled, and the notice is logged only when the
-    ''' message has attachments. ArchiveAttDir replaces strOutputDirectory with the task's own
-    ''' directory.
+    ''' message has attachments. Returns False when an attachment could not be saved. The task model
+    ''' has no folder of its own for attachments: they go to strOutputDirectory.
     ''' </summary>
-    Friend Sub ExportAttachments(ByVal strOutputDirectory As String)
+    Friend Function ExportAttachments(ByVal strOutputDirectory As String) As Boolean
 
         ' A single Try wraps the loop, so an error on one attachment skips all the ones after it.
+        ExportAttachments = True
         Try
 
-            If Not gTasks.Item(gActiveTask).Extended Then
+            If Not gTasks.Item(gActiveTask).intSaveAttachments Then
                 If safeMail.Attachments.Count > 0 Then
                     LogMessage("Export Attachments command was ignored.  'Extended Actions' must be enabled for the task.", "I")
                 End If
-                Exit Sub
+                Exit Function
             End If
 
             Dim x As Integer
             Dim strFilename As String
             Dim strAttFilename As String
-
-            If gTasks.Item(gActiveTask).ArchiveAttDir Then strOutputDirectory = gTasks.Item(gActiveTask).ArchiveAttachmentDir
 
             If Right(strOutputDirectory, 1) <> "\" Then strOutputDirectory = strOutputDirectory & "\"
 
@@ -799,7 +798,7 @@ ErrHandler:
                 strFilename = strAttFilename
 
                 'rename duplicate files
-                If gTasks.Item(gActiveTask).ArchiveAttSequence Then
+                If gTasks.Item(gActiveTask).intNumberAttachments Then
                     Dim strAttachmentName As String
                     Dim strAttachmentExt As String
                     Dim i As Integer = 1
@@ -823,9 +822,10 @@ ErrHandler:
 
         Catch ex As Exception
             LogMessage("Error exporting message attachments: " & ex.Message, "W")
+            ExportAttachments = False
         End Try
 
-    End Sub
+    End Function
 
     ''' <summary>
     ''' Expects a path like "\\Mailbox\Inbox\Reports", which splits into "", "", "Mailbox", "Inbox",
@@ -989,7 +989,7 @@ ErrHandler:
                 Return gActiveMailbox
 
             Case "TASKNAME"
-                Return gTasks.Item(gActiveTask).Name
+                Return gTasks.Item(gActiveTask).strName
 
             Case "FOLDERPATH"
                 Return gCurrentFolder.Replace("\", "")
@@ -1001,7 +1001,7 @@ ErrHandler:
                 Return gOutputFilename
 
             Case "EXPORTFILETYPE"
-                Return gExportEXT(gTasks.Item(gActiveTask).ExportType)
+                Return gExportEXT(gTasks.Item(gActiveTask).intExportType)
 
             Case "YEAR"
                 Return Format(Date.Now, "yyyy")
@@ -1174,5 +1174,43 @@ ErrHandler:
 		Return strProfiles
 
 	End Function
+
+    Friend Const gcDatabaseOK As String = "OK"
+    ''' <summary>
+    ''' The Outlook profiles that Initialize found (LoadOutlookProfiles).
+    ''' </summary>
+    Friend gProfiles As New Collection
+
+    Friend Function ProfileExists(ByVal strProfile As String) As Boolean
+        For Each strName As String In gProfiles
+            If strName = strProfile Then Return True
+        Next
+        Return False
+    End Function
+
+    Friend Function GetDayOfWeek() As String
+        Return Format(Date.Now, "dddd")
+    End Function
+
+    ''' <summary>
+    ''' An entry in the Application event log under the source ProductNameShort. Errors are ignored,
+    ''' because error handlers call this.
+    ''' </summary>
+    Friend Sub LogEvent(ByVal strMessage As String, ByVal entryType As EventLogEntryType)
+        On Error Resume Next
+        EventLog.WriteEntry(gInfo.ProductNameShort, strMessage, entryType)
+    End Sub
+
+    ''' <summary>
+    ''' Uptime (minutes since gStartTime), Processed and TotalProcessed under
+    ''' HKLM\Software\Company\ProductNameShort\Stats, where Initialize and the Configuration Manager
+    ''' read them.
+    ''' </summary>
+    Friend Sub UpdateStats()
+        Dim strKey As String = "HKEY_LOCAL_MACHINE\Software\" & gInfo.Company & "\" & gInfo.ProductNameShort & "\Stats"
+        My.Computer.Registry.SetValue(strKey, "Uptime", DateDiff(DateInterval.Minute, gStartTime, Date.Now).ToString)
+        My.Computer.Registry.SetValue(strKey, "Processed", gProcessedMessages.ToString)
+        My.Computer.Registry.SetValue(strKey, "TotalProcessed", gTotalProcessedMessages.ToString)
+    End Sub
 
 End Module

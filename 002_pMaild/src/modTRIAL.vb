@@ -79,6 +79,20 @@ Module modTRIAL
                 End
             End If
         End If
+        ' Errors in InitializeAfterCheck, which has no handler of its own, land in L0 below.
+        InitializeAfterCheck(cLicense)
+        Exit Sub
+' This is reached for any error above; End stops the process immediately.
+L0:
+        LogEvent(">>> CRITICAL ERROR DURING INITIALIZATION! " & Err.Description, EventLogEntryType.Error)
+        End
+    End Sub
+
+    ''' <summary>
+    ''' The start-up steps behind the licence and beta checks of Initialize; it then runs the main
+    ''' loop until that ends.
+    ''' </summary>
+    Friend Sub InitializeAfterCheck(ByVal cLicense As DongleCode)
         ' Registry.GetValue returns the default only when the key exists without the value. A
         ' missing key gives Nothing, which CInt turns into 0. A non-numeric value throws and lands
         ' in L0, which ends the process.
@@ -160,12 +174,6 @@ Module modTRIAL
         ' not to L0.
         RunMainEventLoop()
 
-
-        Exit Sub
-' This is reached for any error above; End stops the process immediately.
-L0:
-        LogEvent(">>> CRITICAL ERROR DURING INITIALIZATION! " & Err.Description, EventLogEntryType.Error)
-        End
     End Sub
 
     ''' <summary>
@@ -555,7 +563,7 @@ FolderLoop:
                                     End If
 
                                     If gTasks.Item(gActiveTask).intDoNotify Then
-                                        bSendResult = SendMessage(CommandInterpreter(gTasks.Item(gActiveTask).strNotifyRecipients), CommandInterpreter(gTasks.Item(gActiveTask).strNotifySubject), CommandInterpreter(gTasks.Item(gActiveTask).strNotifyMessageText))
+                                        bSendResult = SendMessage(CommandInterpreter(gTasks.Item(gActiveTask).strNotifyRecipients), CommandInterpreter(gTasks.Item(gActiveTask).strNotifySubject), CommandInterpreter(gTasks.Item(gActiveTask).strNotifyMessageText), New Collection From {CommandInterpreter(gTasks.Item(gActiveTask).strNotifyAttachment)})
                                         If Not bSendResult Then
                                             ' Only the value 1 makes a failed notification an
                                             ' error; with any other value processing continues.

@@ -207,6 +207,12 @@ Friend NotInheritable Class DatabaseACCESS
     Public Function Read2() As OdbcDataReader
         Read2 = dbRead2
     End Function
+    Public Sub Close()
+        If dbCon IsNot Nothing Then dbCon.Close()
+        lOpen = False
+        lReadOpen = False
+        lReadOpen2 = False
+    End Sub
 
 End Class
 End Namespace

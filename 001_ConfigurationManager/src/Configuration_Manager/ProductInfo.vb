@@ -374,6 +374,32 @@ Namespace Configuration_Manager
             lLogName = Value
         End Set
     End Property
+    ''' <summary>
+    ''' The SELECT statements of the settings (LOC), mailbox (BOX) and task (TSK) tables.
+    ''' </summary>
+    Friend ReadOnly Property LocTable() As String
+        Get
+            Return "SELECT * FROM LOC"
+        End Get
+    End Property
+    Friend ReadOnly Property BoxTable() As String
+        Get
+            Return "SELECT * FROM BOX"
+        End Get
+    End Property
+    Friend ReadOnly Property TaskTable() As String
+        Get
+            Return "SELECT * FROM TSK"
+        End Get
+    End Property
+    ''' <summary>
+    ''' Today's log file: LogDir\ProductNameShort_yyyy-MM-dd.log.
+    ''' </summary>
+    Friend ReadOnly Property logfile() As String
+        Get
+            Return lLogDir & "" & lProductNameShort & "_" & Date.Now.ToString("yyyy-MM-dd") & ".log"
+        End Get
+    End Property
     Friend Property LogDir() As String
         Get
             Return lLogDir

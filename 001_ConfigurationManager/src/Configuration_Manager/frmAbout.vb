@@ -23,7 +23,7 @@ Public Class frmAbout
         lblUsername.Text = regName
         lblCompany.Text = regCompany
 
-        If bPRIROLOR Then
+        If bICTV Then
             lblPRIROLOR.Visible = True
         End If
 

@@ -166,11 +166,11 @@ Module modCommon
                                     ' share NOTIFY, NOTIFYSUBJECT, NOTIFYMESSAGE and the
                                     ' NOTIFYFROM columns with the general notify settings above.
                                     If bICTV Then
-                                        .intDoICTV = rs.Read2()("DOICTV")
-                                        .strICTVDatabaseTarget = rs.Read2()("STARTPATH") & ""
-                                        .strICTVFileFormats = rs.Read2()("FILETYPE") & ""
-                                        .strICTVDescriptionRE = rs.Read2()("DESCRIPTIONFILE") & ""
-                                        .strICTVOutputDirectory = rs.Read2()("OUTPUTDIR") & ""
+                                        .intDoPRIROLOR = rs.Read2()("DOICTV")
+                                        .strPRIROLORDatabaseTarget = rs.Read2()("STARTPATH") & ""
+                                        .strPRIROLORFileFormats = rs.Read2()("FILETYPE") & ""
+                                        .strPRIROLORDescriptionRE = rs.Read2()("DESCRIPTIONFILE") & ""
+                                        .strPRIROLOROutputDirectory = rs.Read2()("OUTPUTDIR") & ""
                                         .strICTVsite = rs.Read2()("ICTVSITE") & ""
                                         ' NOTIFY and SUCCESNOTIFY are added as INTEGER with no
                                         ' default, so older rows hold NULL. CInt would throw on

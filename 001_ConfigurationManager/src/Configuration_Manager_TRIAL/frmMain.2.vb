@@ -32,8 +32,8 @@ Partial Public Class frmMain
                 If DateDiff(DateInterval.Day, CDate(GetSetting(gInfo.Company & "_" & gInfo.ProductName, "Config", "LastCheck", DateTime.Now.ToString)), DateTime.Now) < 7 Then Exit Sub
             End If
 
-            frmBusy.lblMessage.Text = "Checking for update..."
-            frmBusy.lblMessage.Show()
+            frmBusy.lbMessage.Text = "Checking for update..."
+            frmBusy.lbMessage.Show()
             frmBusy.Show()
             frmBusy.Refresh()
 

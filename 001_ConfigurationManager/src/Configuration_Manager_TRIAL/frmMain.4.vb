@@ -41,10 +41,10 @@ Partial Public Class frmMain
             If gMailboxes.Item(lngIndex).strName = OldMailboxName Then 'Rename Mailbox in Mailbox Collection
                 tmpMailbox.strName = NewMailboxName
                 tmpMailbox.strOutlookProfile = gMailboxes.Item(lngIndex).strOutlookProfile
-                ' Remove and Add put the renamed mailbox at the end of gMailboxes, so its position
-                ' changes; Exit For is needed because the indexes have shifted under the loop.
-                gMailboxes.Remove(lngIndex)
-                gMailboxes.Add(tmpMailbox)
+                ' The renamed mailbox takes the old one's place, so it stays at its tab's position;
+                ' Exit For is needed because the indexes have shifted under the loop.
+                gMailboxes.Add(tmpMailbox, , lngIndex)
+                gMailboxes.Remove(lngIndex + 1)
                 Exit For
             End If
         Next lngIndex
@@ -95,9 +95,9 @@ ErrorHandler:
         tmpTask.strName = NewTaskname
         tmpTask.strMailbox = gActiveMailbox
         gTasks.Add(tmpTask)
-        ' gActiveTask holds a zero-based position, with -1 meaning none (see Startup), so the new
-        ' last task is Count - 1.
-        gActiveTask = gTasks.Count - 1
+        ' gActiveTask holds the 1-based Collection index, with -1 meaning none (see Startup), so
+        ' the new last task is Count.
+        gActiveTask = gTasks.Count
         tmpItem.Text = NewTaskname
         tmpItem.Checked = True
         lvTasklist.Items.Add(tmpItem)
@@ -230,7 +230,7 @@ ErrorHandler:
         tmpDSNlist.GetDSNlist()
         Dim i As Short
         For i = 1 To tmpDSNlist.Count
-            cmbDSN.Items.Add(tmpDSNlist.Item(i))
+            cmbDSN.Items.Add(tmpDSNlist(i))
         Next i
         If cmbDSN.Items.Count > 0 Then cmbDSN.SelectedIndex = 0
         ' The DSN names are already copied into cmbDSN, so the list can be cleared.
