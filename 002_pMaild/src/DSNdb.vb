@@ -27,17 +27,24 @@ Imports System.Data.Odbc
 
     Friend Function TableExists(ByVal strTable As String) As Boolean
         On Error GoTo ErrOccured
-        ' Column 2 of the ODBC "Tables" schema is TABLE_NAME; the match is exact.
-        For Each dbRow As DataRow In dbCon.GetSchema("Tables").Rows
-            If dbRow(2).ToString = strTable Then Return True
-        Next
+        ' Mono's ODBC provider lacks GetSchema, so the tables of the current database come from
+        ' INFORMATION_SCHEMA. Column 2 is TABLE_NAME; the match is exact.
+        Query("SELECT * FROM INFORMATION_SCHEMA.TABLES WHERE TABLE_SCHEMA = ?", dbCon.Database)
+        While dbRead.Read
+            If dbRead(2).ToString = strTable Then Return True
+        End While
 ErrOccured:
         Return False
     End Function
 
-    Friend Function Query(ByVal strSQL As String) As String
+    Friend Function Query(ByVal strSQL As String, ByVal ParamArray values() As Object) As String
         Try
-            dbRead = New OdbcCommand(strSQL, dbCon).ExecuteReader()
+            Dim dbCmd As New OdbcCommand(strSQL, dbCon)
+            ' Each value fills the next ? of strSQL.
+            For Each value As Object In values
+                dbCmd.Parameters.AddWithValue("", value)
+            Next
+            dbRead = dbCmd.ExecuteReader()
         Catch ex As Exception
             Return ex.Message
         End Try

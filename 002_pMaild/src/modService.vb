@@ -99,7 +99,7 @@ Module modService
 
     ''' <summary>
     ''' Writes one line per non-empty CRLF-separated part of strMessage to a daily file
-    ''' &lt;ProductNameShort&gt;_yyyyMMdd.log in LogDir, with fields separated by ¦. Nothing is
+    ''' &lt;ProductNameShort&gt;_yyyy-MM-dd.log in LogDir (the name the Configuration Manager shows as today's log), with fields separated by ¦. Nothing is
     ''' written when logging is off, and write errors go to the event log.
     ''' </summary>
     Friend Sub LogMessage(ByVal strMessage As String, ByVal strStatus As String)
@@ -117,7 +117,7 @@ Module modService
 
         ' Milliseconds are padded to three digits so stamps sort as text; 7 ms becomes "007".
         sTimestamp = Format(Date.Now, "yyyyMMdd HH:mm:ss") & "." & Date.Now.Millisecond.ToString.PadLeft(3, "0")
-        oLogfile = IO.File.AppendText(gInfo.LogDir & "\" & gInfo.ProductNameShort & "_" & Format(Date.Now, "yyyyMMdd") & ".log")
+        oLogfile = IO.File.AppendText(gInfo.LogDir & "\" & gInfo.ProductNameShort & "_" & Format(Date.Now, "yyyy-MM-dd") & ".log")
 
         ReDim msgArray(0)
         msgArray = Split(strMessage, vbCrLf, -1, CompareMethod.Text)
@@ -692,19 +692,11 @@ ErrHandler:
 
         Dim strResult As String
 
-        ' Single quotes are doubled in free text. intType must be a valid index into gExportType,
-        ' or the handler turns logging off.
-        strResult = dblogDatabase.Query("insert into " & gInfo.LogTable & " values(" & "'" & Date.Now() & "','" &
-                                        Replace(gActiveMailbox, "'", "''") & "','" &
-                                        Replace(CStr(gTasks.Item(gActiveTask).strName), "'", "''") & "','" &
-                                        strFunction & "','" &
-                                        Replace(gCurrentFolder, "'", "''") & "','" &
-                                        Replace(strSenderName, "'", "''") & "','" &
-                                        Replace(strSenderAddress, "'", "''") & "','" &
-                                        Replace(strSubject, "'", "''") & "','" &
-                                        CStr(intAttCount) & "','" &
-                                        gExportType(intType) & "','" &
-                                        dReceivedTime.ToString & "')")
+        ' The values go as parameters: dates as dates, and quotes or backslashes (folder paths) as
+        ' they are. intType must be a valid index into gExportType, or the handler turns logging off.
+        strResult = dblogDatabase.Query("insert into " & gInfo.LogTable & " values(?,?,?,?,?,?,?,?,?,?,?)", Date.Now(),
+                                        gActiveMailbox, CStr(gTasks.Item(gActiveTask).strName), strFunction, gCurrentFolder,
+                                        strSenderName, strSenderAddress, strSubject, intAttCount, gExportType(intType), dReceivedTime)
 
         If strResult <> gcDatabaseOK Then
             'db error
@@ -730,9 +722,9 @@ ErrHandler:
     End Sub
 
     ''' <summary>
-    ''' Deletes, one statement per row, each row whose service_time is more than PurgeDays day
+    ''' Deletes, one statement per row, each row whose fldDate is more than PurgeDays day
     ''' boundaries old. With PurgeDays 30, rows from the last 30 days are kept. Only successful
-    ''' deletes are counted.
+    ''' deletes are counted. The table has no key: a delete takes every row of the same fldDate.
     ''' </summary>
     Private Sub PurgeDatabase()
 
@@ -742,12 +734,12 @@ ErrHandler:
         Dim strResult As String
         Dim intCount As Integer
 
-        strResult = dblogDatabase.Query("select * from " & gInfo.LogTable & " order by id")
+        strResult = dblogDatabase.Query("select * from " & gInfo.LogTable & " order by fldDate")
         If strResult = gcDatabaseOK Then
             myReader = dblogDatabase.Read
             While myReader.Read
-                If DateDiff("d", myReader.Item("service_time"), Date.Now) > gInfo.PurgeDays Then
-                    strResult = dblogDatabase.Query("delete from " & gInfo.LogTable & " where id=" & myReader.Item("id"))
+                If DateDiff("d", myReader.Item("fldDate"), Date.Now) > gInfo.PurgeDays Then
+                    strResult = dblogDatabase.Query("delete from " & gInfo.LogTable & " where fldDate=?", myReader.Item("fldDate"))
                     If strResult = gcDatabaseOK Then
                         intCount += 1
                     End If

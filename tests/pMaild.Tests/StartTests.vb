@@ -11,15 +11,6 @@ Public Class StartTests
         Return dir
     End Function
 
-    ''' <summary>
-    ''' ProductInfo builds its paths from the entry assembly, which NUnit's test domain lacks. Mono
-    ''' sets it on the first ExecuteAssembly; pMaild's Main, outside mono-service, only says so.
-    ''' </summary>
-    <OneTimeSetUp>
-    Public Sub SetEntryAssembly()
-        If Reflection.Assembly.GetEntryAssembly Is Nothing Then AppDomain.CurrentDomain.ExecuteAssembly(Path.Combine(TestContext.CurrentContext.TestDirectory, "pMaild.exe"))
-    End Sub
-
     <Test>
     Public Sub StartWithoutLicenceLogsRefusalAndEnds()
         Dim dir As String = TempDir()
@@ -49,7 +40,7 @@ Public Class StartTests
         Do Until worker.Join(200)
             gRunning = False
         Loop
-        Dim log As String = File.ReadAllText(Path.Combine(dir, "logs", "MailDaemon_" & Now.ToString("yyyyMMdd") & ".log"))
+        Dim log As String = File.ReadAllText(Path.Combine(dir, "logs", "MailDaemon_" & Now.ToString("yyyy-MM-dd") & ".log"))
         StringAssert.Contains(">>> MailDaemon starting.....", log)
         StringAssert.Contains(">>> TRIAL VERSION", log)
         Assert.IsTrue(gStopped)

@@ -505,6 +505,7 @@ ErrorHandler:
                         ' selected item.
                         gActiveTask = i
                         gTasks.Item(i).intEnabled = e.Item.Checked
+                        gChanged = True
                         Exit For
                     End If
                 End If

@@ -67,6 +67,11 @@ Partial Public Class frmMain
             dbAdapter = New OdbcDataAdapter(dbCmd)
             ' The table name "log" passed to Fill must match the DataMember set on the grid below.
             dbAdapter.Fill(dbSet, "log")
+            ' The grid is read-only, which on Windows hides the new-record row. Mono's grid (columns
+            ' sized to all cells) fails to replace a DataSource while that row is on or while rows of
+            ' the old one are shown, so the row is turned off and the old DataSource let go first.
+            frmMain.dgLog.AllowUserToAddRows = False
+            frmMain.dgLog.DataSource = Nothing
             frmMain.dgLog.DataSource = dbSet
             frmMain.dgLog.DataMember = "log"
         End Sub
@@ -74,11 +79,16 @@ Partial Public Class frmMain
         Friend Function TableExists(ByVal strTable As String) As Boolean
             On Error GoTo ErrOccured
 
-            dbSchema = dbCon.GetSchema("Tables")
+            ' Mono's ODBC provider lacks GetSchema, so the tables of the current database come from
+            ' INFORMATION_SCHEMA.
+            Dim dbCmd As New OdbcCommand("SELECT * FROM INFORMATION_SCHEMA.TABLES WHERE TABLE_SCHEMA = ?", dbCon)
+            dbCmd.Parameters.AddWithValue("", dbCon.Database)
+            dbSchema = New DataTable
+            Call New OdbcDataAdapter(dbCmd).Fill(dbSchema)
 
             Dim dbRows As DataRow
             For Each dbRows In dbSchema.Rows
-                ' Column 2 of the ODBC "Tables" schema is TABLE_NAME. The match is an exact string
+                ' Column 2 of INFORMATION_SCHEMA.TABLES is TABLE_NAME. The match is an exact string
                 ' comparison.
                 If dbRows(2).ToString = strTable Then
                     Return True
@@ -332,6 +342,7 @@ ErrOccured:
 
         gTasks(gActiveTask).strName = strName
         lvTasklist.SelectedItems(0).Text = strName
+        gChanged = True
     End Sub
 #End Region
 

@@ -42,6 +42,8 @@ Partial Public Class frmTaskProperties
         ' Folder names are stored as one string joined by "]:[" with a trailing separator. For
         ' example, "Inbox]:[Archive]:[" splits into "Inbox", "Archive" and "".
         aList = Split(gTasks(gActiveTask).strInboxFolder, "]:[", -1, CompareMethod.Text)
+        ' Closed by its title-bar button, the form is kept and Load runs again on the same lists.
+        lbSource.Items.Clear()
 
         ' The loop stops before the last element because it is the empty piece after the trailing
         ' separator. A name after the final separator is not listed.
@@ -111,6 +113,7 @@ Partial Public Class frmTaskProperties
         chkCopy.Checked = gTasks(gActiveTask).intDoCopy
         ' Uses the same "]:[" format and trailing-separator rule as the source folders.
         aList = Split(gTasks(gActiveTask).strCopyFolders, "]:[", -1, CompareMethod.Text)
+        lbCopyFolderList.Items.Clear()
 
         For J = 0 To UBound(aList) - 1
             If aList(J) <> "" Then Call lbCopyFolderList.Items.Add(aList(J))

@@ -258,7 +258,8 @@ Partial Public Class frmTaskProperties
 
 		' mark settings as changed
 		frmMain.gChanged = True
-		' close form
+		' close form (Close before Dispose, as in cmdCancel_Click)
+		Me.Close()
 		Me.Dispose()
 
 		' Keeps the success path from running into the error handler below.
