@@ -612,12 +612,9 @@ ErrHandler:
         Dim refSubPath As String = Nothing
         Dim refFolderPath As String
 
-        refFolderPath = Text.RegularExpressions.Regex.Replace(strFolderPath, "^\\+|\\+$", "")
-        folderTree = refFolderPath.Split("\")
-
-        If folderTree.Length = 3 Then
-            folderTree = strFolderPath.Split("\")
-        End If
+        ' As \\Root\Level\...: element 2 names the store, whose FolderPath is \\Root; 3 on are the levels.
+        folderTree = ("\\" & Text.RegularExpressions.Regex.Replace(strFolderPath, "^\\+|\\+$", "")).Split("\")
+        refFolderPath = "\\" & folderTree(2)
 
         For Each oFolder In oNs.Folders
             If oFolder.FolderPath = refFolderPath Then
@@ -1002,25 +999,25 @@ ErrHandler:
                 Return Format(Date.Now, "yy")
 
             Case "QTR"
-                Return Format(Date.Now, "q")
+                Return DatePart("q", Date.Now)
 
             Case "WEEK"
-                Return Format(Date.Now, "ww")
+                Return DatePart("ww", Date.Now)
 
             Case "WEEK_WED"
-                Return Format(Date.Now, "W")
+                Return DatePart("ww", Date.Now, FirstDayOfWeek.Wednesday)
 
             Case "WEEK_THU"
-                Return Format(Date.Now, "W")
+                Return DatePart("ww", Date.Now, FirstDayOfWeek.Thursday)
 
             Case "WEEK_FRI"
-                Return Format(Date.Now, "W")
+                Return DatePart("ww", Date.Now, FirstDayOfWeek.Friday)
 
             Case "WEEK_SAT"
-                Return Format(Date.Now, "W")
+                Return DatePart("ww", Date.Now, FirstDayOfWeek.Saturday)
 
             Case "WEEK_SUN"
-                Return Format(Date.Now, "W")
+                Return DatePart("ww", Date.Now, FirstDayOfWeek.Sunday)
 
             Case "WEEKNUM1"
                 ' With the FirstDay rule and Monday start, week 1 is the week holding 1 January.

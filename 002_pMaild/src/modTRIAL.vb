@@ -260,6 +260,9 @@ FolderLoop:
 
                                 safeMail = New Redemption.SafeMailItem
                                 safeMail.Item = oMessage
+                                ' The sender of the message at hand, for %SENDER and %SENDERADDRESS.
+                                iSender = safeMail.SenderName
+                                iAddress = safeMail.SenderEmailAddress
                                 'FILTERS
                                 'ATTACHMENT FILTER
                                 If gTasks.Item(gActiveTask).strFilterAttachments <> "" Then

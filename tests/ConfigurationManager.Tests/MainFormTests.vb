@@ -98,4 +98,94 @@ Public Class MainFormTests
         Ui.AnswerDialogs(Sub() Ui.Invoke(f, "TaskClear"))
         Assert.AreEqual(0, gTasks.Count + f.lvTasklist.Items.Count)
     End Sub
+
+    <Test>
+    Public Sub PreferencesRoundTripWithRunMasksAndPollingMinimum()
+        gInfo.ValidRunDays = "1010101"
+        gInfo.ValidRunHours = "000000001111111111000000"
+        gInfo.PollingInterval = 45
+        gInfo.DSNname = "MailDaemonLog"
+        gInfo.PurgeTable = True
+        gInfo.PurgeDays = 12
+        Ui.Invoke(f, "SetConfiguration")
+        Assert.IsTrue(f.chkMonday.Checked And f.chkSunday.Checked And Not f.chkTuesday.Checked)
+        Assert.IsTrue(f.chkVR08.Checked And f.chkVR17.Checked And Not f.chkVR18.Checked)
+        Assert.IsTrue(f.gChanged, "showing the settings goes through the change handlers")
+
+        f.chkSunday.Checked = False
+        f.chkVR18.Checked = True
+        f.txtPollingInterval.Text = "10"
+        Dim seen As List(Of String) = Ui.AnswerDialogs(Sub() Ui.Invoke(f, "txtPollingInterval_LostFocus", f, EventArgs.Empty))
+        Assert.AreEqual("30", f.txtPollingInterval.Text)
+        CollectionAssert.Contains(seen, "Warning")
+        Ui.Invoke(f, "SaveConfiguration")
+        Assert.AreEqual("1010100", gInfo.ValidRunDays)
+        Assert.AreEqual("000000001111111111100000", gInfo.ValidRunHours)
+        Assert.AreEqual(30, gInfo.PollingInterval)
+        Assert.AreEqual(12, gInfo.PurgeDays)
+        Assert.IsFalse(f.gChanged)
+    End Sub
+
+    <Test>
+    Public Sub SaveReportsTheClosedDatabaseAndClosingAsksFirst()
+        f.txtPurgeDays.Text = "21"
+        ' The configuration database's connection string is a hidden string, so it cannot open.
+        CollectionAssert.Contains(Ui.AnswerDialogs(Sub() f.SaveSettings()), "Configuration error")
+        Assert.AreEqual(21, gInfo.PurgeDays)
+
+        f.gChanged = True
+        Dim closing As New FormClosingEventArgs(CloseReason.UserClosing, False)
+        Ui.AnswerDialogs(Sub() Ui.Invoke(f, "frmMain_FormClosing", f, closing), "^Cancel$", "mousemove --window {0} 5 5 click 1")
+        Assert.IsTrue(closing.Cancel, "Cancel keeps the window open")
+        closing = New FormClosingEventArgs(CloseReason.UserClosing, False)
+        Ui.AnswerDialogs(Sub() Ui.Invoke(f, "frmMain_FormClosing", f, closing), "^No$", "mousemove --window {0} 5 5 click 1")
+        Assert.IsFalse(closing.Cancel, "No closes without saving")
+    End Sub
+
+    <Test>
+    Public Sub LogViewerListsShowsTailsAndFollowsTheNewDay()
+        Dim dir As String = Ui.TempDir()
+        gInfo.LogDir = dir
+        File.WriteAllText(Path.Combine(dir, "MailDaemon_2026-01-01.log"), New String("x"c, 12000) & vbNewLine & "last line" & vbNewLine)
+        Dim today As String = Path.Combine(dir, "MailDaemon_" & Now.ToString("yyyy-MM-dd") & ".log")
+        File.WriteAllText(today, "today" & vbNewLine)
+        Ui.Invoke(f, "LoadLogfiles")
+        Assert.AreEqual({"Current", Path.GetFileName(today), "MailDaemon_2026-01-01.log"}, f.cmbLogfiles.Items.Cast(Of String).ToArray, "newest first")
+        f.cmbViewLog.SelectedItem = "10"
+        f.cmbLogfiles.SelectedIndex = 2
+        Assert.AreEqual("last line" & vbNewLine, f.txtLogviewer.Text, "only the last 10 kB, from the first whole line")
+
+        ' A Current view that still shows yesterday's file moves to today's on the next tick.
+        f.cmbLogfiles.SelectedIndex = 0
+        Ui.Invoke(f, "tmrRefresh_Tick", f, EventArgs.Empty)
+        StringAssert.EndsWith(Path.GetFileName(today), f.lblLogfilename.Text)
+        Assert.AreEqual("today" & vbNewLine, f.txtLogviewer.Text)
+    End Sub
+
+    <Test>
+    Public Sub StatisticsShowAndClearTheDaemonsCounters()
+        Dim key As String = "HKEY_LOCAL_MACHINE\Software\Examplesoft\MailDaemon\Stats"
+        Microsoft.Win32.Registry.SetValue(key & "\Tasks\box:t1", "Processed", "5")
+        Microsoft.Win32.Registry.SetValue(key & "\Tasks\box:t1", "Errors", "1")
+        Microsoft.Win32.Registry.SetValue(key, "Total:box:t1", "7")
+        f.CreateStatGrid()
+        ' Mono's registry keeps key names in lower case, so the test's names are lower case.
+        Dim row As ListViewItem = f.lvStats.Items.Cast(Of ListViewItem).First(Function(i) i.Text = "box")
+        Assert.AreEqual({"box", "t1", "5", "1", "7"}, row.SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(i) i.Text).ToArray)
+        Ui.Invoke(f, "ClearStatistics")
+        Assert.AreEqual("0", Microsoft.Win32.Registry.GetValue(key, "Total:box:t1", Nothing))
+        Assert.AreEqual("0", Microsoft.Win32.Registry.GetValue(key & "\Tasks\box:t1", "Processed", Nothing))
+    End Sub
+
+    <Test>
+    Public Sub WebUpdateCheckFetchesTheServersVersionFile()
+        ' The stand-in server (stubs/webupdate, see README) answers version 2.0.0. The answer is
+        ' saved under c:\, which Mono writes to a folder "c:" in the working folder but looks for in
+        ' /, so the check ends there without a dialog.
+        Dim saved As String = Path.Combine(Directory.GetCurrentDirectory, "c:", "Examplesoft_MailDaemon.webupdate")
+        Directory.CreateDirectory(Path.GetDirectoryName(saved))
+        File.Delete(saved)
+        Ui.AnswerDialogs(Sub() Ui.Invoke(f, "CheckWebUpdate", True))
+        StringAssert.StartsWith("version:2.0.0|url:", File.ReadAllText(saved))
+    End Sub
 End Class

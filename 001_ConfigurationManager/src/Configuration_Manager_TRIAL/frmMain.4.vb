@@ -386,8 +386,8 @@ ErrorHandler:
 
         If IO.Directory.Exists(gInfo.LogDir) Then
             Dim colFiles As String() = IO.Directory.GetFiles(gInfo.LogDir)
-            ' When GetFiles returns the date-stamped names in ascending order, reversing lists the
-            ' newest first.
+            ' Sorted, the date-stamped names ascend, so reversing lists the newest first.
+            Array.Sort(colFiles)
             Array.Reverse(colFiles)
             cmbLogfiles.Items.Clear()
             ' The "Current" entry always exists, so setting SelectedIndex to 0 always selects it
