@@ -188,4 +188,10 @@ Public Class MainFormTests
         Ui.AnswerDialogs(Sub() Ui.Invoke(f, "CheckWebUpdate", True))
         StringAssert.StartsWith("version:2.0.0|url:", File.ReadAllText(saved))
     End Sub
+
+    <Test>
+    Public Sub AboutShowsTheVersion()
+        Dim seen As List(Of String) = Ui.AnswerDialogs(Sub() Ui.Invoke(f, "mnuHelpAbout_Click", f, EventArgs.Empty), "^Version ", "getwindowname {0}", "^Luk$", "mousemove --window {0} 5 5 click 1")
+        CollectionAssert.Contains(seen, "Version 1.0.0")
+    End Sub
 End Class
