@@ -99,8 +99,9 @@ Module modService
 
     ''' <summary>
     ''' Writes one line per non-empty CRLF-separated part of strMessage to a daily file
-    ''' &lt;ProductNameShort&gt;_yyyy-MM-dd.log in LogDir (the name the Configuration Manager shows as today's log), with fields separated by ¦. Nothing is
-    ''' written when logging is off, and write errors go to the event log.
+    ''' &lt;ProductNameShort&gt;_yyyy-MM-dd.log in LogDir, the Configuration Manager's today's log,
+    ''' with fields separated by ¦. Nothing is written when logging is off, and write errors go to
+    ''' the event log.
     ''' </summary>
     Friend Sub LogMessage(ByVal strMessage As String, ByVal strStatus As String)
 

@@ -17,7 +17,7 @@ Public Class TaskDialogTests
         Return d
     End Function
 
-    ''' <summary>Runs act every 300 ms on the UI thread, also inside the modal loops of the code.</summary>
+    ' Runs act every 300 ms on this thread, also inside the modal loops of the code under test.
     Private Function Every(ByVal act As Action) As Timer
         Dim t As New Timer With {.Interval = 300}
         AddHandler t.Tick, Sub() act()
@@ -100,20 +100,19 @@ Public Class TaskDialogTests
         gActiveMailboxIndex = 1
         Dim d As frmTaskProperties = Open(Saved())
         Dim stores, folders As String()
-        Dim seen As List(Of String)
         Using Every(Sub()
                         For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray
-                            Dim lv As ListView = If(TypeOf f Is frmSelectOutlookFolders, CType(f, frmSelectOutlookFolders).lvFolders, If(TypeOf f Is frmOutlookFolders, CType(f, frmOutlookFolders).lvFolders, Nothing))
+                            Dim lv As ListView = If(TryCast(f, frmSelectOutlookFolders)?.lvFolders, TryCast(f, frmOutlookFolders)?.lvFolders)
                             If lv Is Nothing OrElse Not f.Visible Then Continue For
-                            If TypeOf f Is frmSelectOutlookFolders Then stores = lv.Items.Cast(Of ListViewItem).Select(Function(i) i.Text).ToArray Else folders = lv.Items.Cast(Of ListViewItem).Select(Function(i) i.Text).ToArray
+                            Dim texts As String() = lv.Items.Cast(Of ListViewItem).Select(Function(i) i.Text).ToArray
+                            If TypeOf f Is frmSelectOutlookFolders Then stores = texts Else folders = texts
                             lv.Items(0).Checked = True
                             lv.Items(lv.Items.Count - 1).Checked = True
                             Ui.Invoke(f, "cmdOk_Click", f, EventArgs.Empty)
                         Next
                     End Sub)
-            seen = Ui.AnswerDialogs(Sub() Ui.Invoke(d, "cmdSourceBrowseOutlook_Click", d, EventArgs.Empty), "Query Outlook", "key --window {0} Return")
+            CollectionAssert.Contains(Ui.AnswerDialogs(Sub() Ui.Invoke(d, "cmdSourceBrowseOutlook_Click", d, EventArgs.Empty), "Query Outlook", "key --window {0} Return"), "Query Outlook")
         End Using
-        CollectionAssert.Contains(seen, "Query Outlook")
         Assert.AreEqual({"\\p"}, stores)
         Assert.AreEqual({"\\p\Archive", "\\p\Inbox", "\\p\Inbox\A"}, folders)
         Assert.AreEqual({"\\p\Inbox", "\\p\Inbox\A", "\\p\Archive"}, d.lbSource.Items.Cast(Of String).ToArray, "a listed folder is not added twice")

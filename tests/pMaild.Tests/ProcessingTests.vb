@@ -20,9 +20,14 @@ Public Class ProcessingTests
     Public Sub Start()
         gInfo.Log2Database = False
         Environment.SetEnvironmentVariable("MONO_REGISTRY_PATH", Path.GetTempPath & "pmjob_registry_" & Guid.NewGuid.ToString("N"))
-        ' Without Outlook profiles the start prepares the export types and returns.
+        ' The start prepares the export types; without tasks its main loop does nothing until stopped.
+        gTasks = New Collection
         eventSinks = New ArrayList
-        InitializeAfterCheck(New DongleCode)
+        Dim worker As New Threading.Thread(Sub() InitializeAfterCheck(New DongleCode))
+        worker.Start()
+        Do Until worker.Join(200)
+            gRunning = False
+        Loop
         eventSinks = New ArrayList
     End Sub
 
@@ -45,8 +50,9 @@ Public Class ProcessingTests
     End Sub
 
     <TearDown>
-    Public Sub ClearStatistics()
+    Public Sub ClearStatisticsAndTasks()
         Microsoft.Win32.Registry.LocalMachine.DeleteSubKeyTree("Software\Examplesoft", False)
+        gTasks = New Collection
     End Sub
 
     ''' <summary>Task 1 of mailbox Main on the Inbox, taking unread mail from the sender Ann and marking it read.</summary>
@@ -82,6 +88,18 @@ Public Class ProcessingTests
         StringAssert.IsMatch("Logging on to: Main \(P\)[\s\S]*\[Main\]::\[T\]:\[\\\\P\\Inbox\][\s\S]*Marked message as read[\s\S]*Logoff succeeded", Log())
         Dim stats As String = "HKEY_LOCAL_MACHINE\Software\Examplesoft\MailDaemon\Stats"
         Assert.AreEqual({"1", "1", "0"}, {Microsoft.Win32.Registry.GetValue(stats & "\Tasks\Main:T", "Processed", ""), Microsoft.Win32.Registry.GetValue(stats, "Total:Main:T", ""), Microsoft.Win32.Registry.GetValue(stats, "Processed", "")})
+    End Sub
+
+    ''' <summary>The trial's 60th task check stops the main loop after a minute's grace.</summary>
+    <Test, Timeout(120000)>
+    Public Sub SixtiethTaskCheckStopsTheDaemon()
+        TaskCheckCount = 59
+        gRunning = True
+        TaskCheck()
+        Dim forced As Boolean = bForceStop
+        bForceStop = False
+        Assert.IsTrue(forced And Not gRunning)
+        StringAssert.Contains("MAXIMUM RUNTIME HAS EXPIRED", Log())
     End Sub
 
     ''' <summary>Whether Ann's unread report (written anew) passes the filters.</summary>
