@@ -32,15 +32,7 @@ Public Class LogDatabaseTests
         gInfo.DSNdb = "maildaemon"
         gInfo.LogTable = "pmtest"
         gStopped = False
-        ' The main loop's cleanup drops eventSinks, as the end of a process would; each start here
-        ' begins and leaves it as a new process has it.
-        eventSinks = New ArrayList
-        Dim worker As New Threading.Thread(Sub() InitializeAfterCheck(New DongleCode))
-        worker.Start()
-        Do Until worker.Join(200)
-            gRunning = False
-        Loop
-        eventSinks = New ArrayList
+        Common.StartAndStop()
         Return File.ReadAllText(Directory.GetFiles(dir, "*.log").Single)
     End Function
 

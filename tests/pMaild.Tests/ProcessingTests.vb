@@ -22,13 +22,7 @@ Public Class ProcessingTests
         Environment.SetEnvironmentVariable("MONO_REGISTRY_PATH", Path.GetTempPath & "pmjob_registry_" & Guid.NewGuid.ToString("N"))
         ' The start prepares the export types; without tasks its main loop does nothing until stopped.
         gTasks = New Collection
-        eventSinks = New ArrayList
-        Dim worker As New Threading.Thread(Sub() InitializeAfterCheck(New DongleCode))
-        worker.Start()
-        Do Until worker.Join(200)
-            gRunning = False
-        Loop
-        eventSinks = New ArrayList
+        Common.StartAndStop()
     End Sub
 
     ''' <summary>Ann's unread report with an attachment; Bob's unread mail; Ann's read report.</summary>

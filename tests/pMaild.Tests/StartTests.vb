@@ -34,12 +34,7 @@ Public Class StartTests
         Dim dir As String = TempDir()
         Environment.SetEnvironmentVariable("MONO_REGISTRY_PATH", dir & "/registry")
         gInfo.LogDir = dir & "/logs"
-        Dim worker As New Threading.Thread(Sub() InitializeAfterCheck(New DongleCode))
-        worker.Start()
-        ' Without Outlook profiles the main loop ends by itself; with some it is stopped as OnStop does.
-        Do Until worker.Join(200)
-            gRunning = False
-        Loop
+        Common.StartAndStop()
         Dim log As String = File.ReadAllText(Path.Combine(dir, "logs", "MailDaemon_" & Now.ToString("yyyy-MM-dd") & ".log"))
         StringAssert.Contains(">>> MailDaemon starting.....", log)
         StringAssert.Contains(">>> TRIAL VERSION", log)
