@@ -155,6 +155,16 @@ Public Class MainFormTests
         f.cmbLogfiles.SelectedIndex = 2
         Assert.AreEqual("last line" & vbNewLine, f.txtLogviewer.Text, "only the last 10 kB, from the first whole line")
 
+        ' Auto refresh follows what the daemon appends to the file shown.
+        f.Handle.ToString()
+        f.chkAutoTail.Checked = True
+        File.AppendAllText(Path.Combine(dir, "MailDaemon_2026-01-01.log"), "appended" & vbNewLine)
+        Dim deadline As Date = Now.AddSeconds(10)
+        Do Until f.txtLogviewer.Text.EndsWith("appended" & vbNewLine) OrElse Now > deadline
+            Application.DoEvents()
+        Loop
+        Assert.AreEqual("last line" & vbNewLine & "appended" & vbNewLine, f.txtLogviewer.Text)
+
         ' A Current view that still shows yesterday's file moves to today's on the next tick.
         f.cmbLogfiles.SelectedIndex = 0
         Ui.Invoke(f, "tmrRefresh_Tick", f, EventArgs.Empty)
