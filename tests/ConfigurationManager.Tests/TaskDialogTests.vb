@@ -65,6 +65,7 @@ Public Class TaskDialogTests
                         {t.strInboxOption, t.strInboxFolder, t.strFilterSenderName, t.strValidRunDays, t.strValidRunHours, t.strCopyFolders, t.strForwardRecipients, t.strNotifyMessageText, t.strNotifySubject, t.strOutputFolder})
         Assert.AreEqual({5, 1}, {t.intExportType, t.intMove2Error})
         Assert.IsTrue(t.intDoCopy And t.intDoForward And Not t.intDoMove)
+        Assert.AreEqual({"Hi", "Bye"}, Open(t).txtNotifyMessageText.Lines, "the message reopens with its line break")
     End Sub
 
     <Test>

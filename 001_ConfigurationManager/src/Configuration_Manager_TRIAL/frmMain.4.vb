@@ -94,6 +94,7 @@ ErrorHandler:
         tabMain.SelectTab(2)
         tmpTask.strName = NewTaskname
         tmpTask.strMailbox = gActiveMailbox
+        tmpTask.intEnabled = True
         gTasks.Add(tmpTask)
         ' gActiveTask holds the 1-based Collection index, with -1 meaning none (see Startup), so
         ' the new last task is Count.

@@ -125,7 +125,7 @@ Partial Public Class frmTaskProperties
         chkNotify.Checked = gTasks(gActiveTask).intDoNotify
         txtNotifyRecipients.Text = gTasks(gActiveTask).strNotifyRecipients
         txtNotifySubject.Text = gTasks(gActiveTask).strNotifySubject
-        txtNotifyMessageText.Text = gTasks(gActiveTask).strNotifyMessageText
+        txtNotifyMessageText.Text = Replace(gTasks(gActiveTask).strNotifyMessageText, "]|[", vbCrLf)
         txtNotifyAttachment.Text = gTasks(gActiveTask).strNotifyAttachment
         chkNotifyFail.Checked = gTasks(gActiveTask).intNotifyFailOnError
         chkMove.Checked = gTasks(gActiveTask).intDoMove
