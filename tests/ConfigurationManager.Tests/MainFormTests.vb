@@ -71,6 +71,7 @@ Public Class MainFormTests
         Dim seen As List(Of String) = Ui.AnswerDialogs(Sub() Ui.Invoke(f, "TaskAdd"), "Add Task", "key --window {0} Return", "ERROR", "key --window {0} Return", "::", "getwindowname {0}", "^&Cancel$", "mousemove --window {0} 9 9 click 1")
         Assert.AreEqual({"T1", "T2", "Box_Task3"}, Names(gTasks))
         Assert.AreEqual(3, gActiveTask)
+        Assert.IsTrue(gTasks(3).intEnabled, "the new task is enabled, as its ticked item shows")
         CollectionAssert.Contains(seen, "Box::Box_Task3")
 
         f.gChanged = False
@@ -185,6 +186,39 @@ Public Class MainFormTests
         Ui.Invoke(f, "ClearStatistics")
         Assert.AreEqual("0", Microsoft.Win32.Registry.GetValue(key, "Total:box:t1", Nothing))
         Assert.AreEqual("0", Microsoft.Win32.Registry.GetValue(key & "\Tasks\box:t1", "Processed", Nothing))
+    End Sub
+
+    <Test>
+    Public Sub ServiceButtonStartsTheDaemonUnderMonoServiceAndStopsIt()
+        Dim dir As String = Ui.TempDir()
+        Dim lockFile As String = Path.Combine(dir, "pmaild.lock")
+        Environment.SetEnvironmentVariable("MAILDAEMON_SERVICE", Ui.DaemonExe & ":" & lockFile)
+        Environment.SetEnvironmentVariable("MONO_EVENTLOG_TYPE", "local:" & dir & "/events")
+        Ui.AnswerDialogs(Sub() Ui.Invoke(f, "cmdStartStopService_Click", f, EventArgs.Empty), "Start MailDaemon", "key --window {0} Return")
+        Dim id As Integer, alive As Boolean
+        Dim deadline As Date = Now.AddSeconds(60)
+        Do Until alive OrElse Now > deadline
+            alive = File.Exists(lockFile) AndAlso Integer.TryParse(File.ReadAllText(lockFile), id) AndAlso Directory.Exists("/proc/" & id)
+            Threading.Thread.Sleep(20)
+        Loop
+        Assert.IsTrue(alive, "mono-service writes its lock file and runs the daemon")
+        ' Without a licence the daemon logs its refusal and ends.
+        Do While Directory.Exists("/proc/" & id) AndAlso Now < deadline
+            Threading.Thread.Sleep(200)
+        Loop
+        StringAssert.IsMatch("Source: MailDaemon[\s\S]*(TRIAL-PERIOD EXPIRED|CRITICAL ERROR DURING INITIALIZATION)", String.Join("", Directory.GetFiles(dir & "/events", "*.log", SearchOption.AllDirectories).Select(AddressOf File.ReadAllText)))
+        Ui.Invoke(f, "RefreshStatus")
+        Assert.AreEqual("Stopped", f.lblService.Text)
+
+        ' A live process of the test's own in the lock file is the running service, which Stop ends.
+        Using p As Process = Process.Start("sleep", "600")
+            File.WriteAllText(lockFile, p.Id.ToString)
+            Ui.Invoke(f, "RefreshStatus")
+            Assert.AreEqual("Running", f.lblService.Text)
+            Ui.AnswerDialogs(Sub() Ui.Invoke(f, "cmdStartStopService_Click", f, EventArgs.Empty), "Stop MailDaemon", "key --window {0} Return")
+            Assert.IsTrue(p.WaitForExit(10000), "the service process ends")
+        End Using
+        Environment.SetEnvironmentVariable("MAILDAEMON_SERVICE", Nothing)
     End Sub
 
     <Test>

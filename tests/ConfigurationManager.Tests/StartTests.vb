@@ -16,13 +16,23 @@ Public Class StartTests
     End Sub
 
     <Test>
-    Public Sub StartupBehindTheCheckListsTheLogFiles()
+    Public Sub StartupBehindTheCheckListsTheLogFilesAndShowsTheServiceState()
         Dim dir As String = Ui.TempDir()
         File.WriteAllText(Path.Combine(dir, "MailDaemon_2026-01-02.log"), "line" & vbNewLine)
         gInfo.LogDir = dir
         Dim f As Configuration_Manager_TRIAL.frmMain = Ui.MainForm
-        ' Mono's ServiceController throws NotImplementedException, which Startup reports in a box.
-        Ui.AnswerDialogs(Sub() Ui.Invoke(f, "Startup"))
+        Environment.SetEnvironmentVariable("MAILDAEMON_SERVICE", Nothing)
+        ' As in a new program: the configuration database (hidden connection string) loads none.
+        gMailboxes.Clear()
+        gTasks.Clear()
+        CollectionAssert.DoesNotContain(Ui.AnswerDialogs(Sub() Ui.Invoke(f, "Startup")), "ERROR", "no error box")
         Assert.AreEqual({"Current", "MailDaemon_2026-01-02.log"}, f.cmbLogfiles.Items.Cast(Of String).ToArray)
+        Assert.AreEqual("Not Installed", f.lblService.Text)
+        Assert.IsTrue(f.tmrRefresh.Enabled)
+        ' The installed service (stubs/ServiceProcess): the built daemon, no daemon running.
+        Environment.SetEnvironmentVariable("MAILDAEMON_SERVICE", Ui.DaemonExe & ":" & Path.Combine(dir, "pmaild.lock"))
+        Ui.Invoke(f, "tmrRefresh_Tick", f, EventArgs.Empty)
+        Assert.AreEqual("Stopped", f.lblService.Text)
+        Environment.SetEnvironmentVariable("MAILDAEMON_SERVICE", Nothing)
     End Sub
 End Class
