@@ -222,15 +222,22 @@ Public Class MainFormTests
     End Sub
 
     <Test>
-    Public Sub WebUpdateCheckFetchesTheServersVersionFile()
-        ' The stand-in server (stubs/webupdate, see README) answers version 2.0.0. The answer is
-        ' saved under c:\, which Mono writes to a folder "c:" in the working folder but looks for in
-        ' /, so the check ends there without a dialog.
-        Dim saved As String = Path.Combine(Directory.GetCurrentDirectory, "c:", "Examplesoft_MailDaemon.webupdate")
-        Directory.CreateDirectory(Path.GetDirectoryName(saved))
-        File.Delete(saved)
-        Ui.AnswerDialogs(Sub() Ui.Invoke(f, "CheckWebUpdate", True))
-        StringAssert.StartsWith("version:2.0.0|url:", File.ReadAllText(saved))
+    Public Sub WebUpdateCheckReadsTheServersVersionAndOpensTheUpdateDialog()
+        ' The stand-in server (stubs/webupdate, see README) answers version 2.0.0 and its page. The
+        ' answer is saved as c:\..., which needs a folder "c:" in the working folder (tests/run). The
+        ' update dialog that follows fails on user32's MessageBeep, and the check's error handler
+        ' ends it. Run from a window's message loop, as the Help menu runs it: Mono then ends that
+        ' loop (README).
+        gInfo.WebUpdateVersion = Nothing
+        gInfo.WebUpdateUrl = Nothing
+        Dim host As New Form
+        AddHandler host.Shown, Sub()
+                                   Ui.Invoke(f, "CheckWebUpdate", True)
+                                   host.Close()
+                               End Sub
+        Ui.AnswerDialogs(Sub() Application.Run(host))
+        Assert.AreEqual({"2.0.0", "http://www.updates.example/maildaemon.auto/index.html"}, {gInfo.WebUpdateVersion, gInfo.WebUpdateUrl})
+        Assert.IsFalse(File.Exists("c:\Examplesoft_MailDaemon.webupdate"), "the downloaded file is removed")
     End Sub
 
     <Test>
