@@ -22,10 +22,15 @@ Public Class StartTests
         gInfo.LogDir = dir
         Dim f As Configuration_Manager_TRIAL.frmMain = Ui.MainForm
         Environment.SetEnvironmentVariable("MAILDAEMON_SERVICE", Nothing)
-        ' As in a new program: the configuration database (hidden connection string) loads none.
+        ' Two mailboxes, as ConfigurationLoad gives them, on the window as it is shown.
         gMailboxes.Clear()
         gTasks.Clear()
+        gMailboxes.Add(New Mailbox With {.strName = "Sales", .strOutlookProfile = "profile1"})
+        gMailboxes.Add(New Mailbox With {.strName = "Support", .strOutlookProfile = "profile1"})
+        Microsoft.Win32.Registry.CurrentUser.CreateSubKey("Software\Microsoft\Windows NT\CurrentVersion\Windows Messaging Subsystem\Profiles\profile1").Close()
+        f.Handle.ToString()
         CollectionAssert.DoesNotContain(Ui.AnswerDialogs(Sub() Ui.Invoke(f, "Startup")), "ERROR", "no error box")
+        Assert.AreEqual({"Sales", 1}, {gActiveMailbox, gActiveMailboxIndex}, "the first mailbox is active")
         Assert.AreEqual({"Current", "MailDaemon_2026-01-02.log"}, f.cmbLogfiles.Items.Cast(Of String).ToArray)
         Assert.AreEqual("Not Installed", f.lblService.Text)
         Assert.IsTrue(f.tmrRefresh.Enabled)

@@ -355,7 +355,9 @@ Namespace Configuration_Manager_TRIAL
         End Sub
 
         Private Sub tabMailboxes_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tabMailboxes.SelectedIndexChanged
-            ' Tab indexes are 0-based and gMailboxes is 1-based, so tab 0 is mailbox 1.
+            ' Tab indexes are 0-based and gMailboxes is 1-based, so tab 0 is mailbox 1. Emptying the
+            ' tabs raises this with no tab selected (-1), which selects no mailbox.
+            If tabMailboxes.SelectedIndex = -1 Then Exit Sub
             SetMailbox(tabMailboxes.SelectedIndex + 1)
         End Sub
 
