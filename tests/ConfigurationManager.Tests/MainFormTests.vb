@@ -145,8 +145,9 @@ Public Class MainFormTests
 
     <Test>
     Public Sub LogViewerListsShowsTailsAndFollowsTheNewDay()
-        Dim dir As String = Ui.TempDir()
-        gInfo.LogDir = dir
+        ' A folder written as the default one is, <exe folder>\logs\ (MONO_IOMAP, MONO_MANAGED_WATCHER).
+        Dim dir As String = Directory.CreateDirectory(Path.Combine(Ui.TempDir(), "logs")).FullName
+        gInfo.LogDir = Path.GetDirectoryName(dir) & "\logs\"
         File.WriteAllText(Path.Combine(dir, "MailDaemon_2026-01-01.log"), New String("x"c, 12000) & vbNewLine & "last line" & vbNewLine)
         Dim today As String = Path.Combine(dir, "MailDaemon_" & Now.ToString("yyyy-MM-dd") & ".log")
         File.WriteAllText(today, "today" & vbNewLine)
@@ -222,22 +223,46 @@ Public Class MainFormTests
     End Sub
 
     <Test>
-    Public Sub WebUpdateCheckReadsTheServersVersionAndOpensTheUpdateDialog()
+    Public Sub WebUpdateCheckOpensTheUpdateDialogAndTheProgramRunsOn()
         ' The stand-in server (stubs/webupdate, see README) answers version 2.0.0 and its page. The
         ' answer is saved as c:\..., which needs a folder "c:" in the working folder (tests/run). The
-        ' update dialog that follows fails on user32's MessageBeep, and the check's error handler
-        ' ends it. Run from a window's message loop, as the Help menu runs it: Mono then ends that
-        ' loop (README).
-        gInfo.WebUpdateVersion = Nothing
-        gInfo.WebUpdateUrl = Nothing
+        ' dialog's beep is the dllmap stand-in in MailDaemonManager.exe.config. Run from a window's
+        ' message loop, as the Help menu runs it.
+        Dim app As String = gInfo.Company & "_" & gInfo.ProductName
+        SaveSetting(app, "Config", "WebUpdate", "1")
+        SaveSetting(app, "Config", "LastCheck", "")
+        f.mnuHelpAutoCheck.Checked = True
+        Dim shown As String() = Nothing, loopRuns As Boolean = False
         Dim host As New Form
-        AddHandler host.Shown, Sub()
-                                   Ui.Invoke(f, "CheckWebUpdate", True)
+        ' The user ticks "Disable WebUpdate" and closes the dialog.
+        Dim user As New Timer With {.Interval = 300}
+        AddHandler user.Tick, Sub()
+                                  Dim d As Configuration_Manager_TRIAL.frmWebUpdate = Application.OpenForms.OfType(Of Configuration_Manager_TRIAL.frmWebUpdate).FirstOrDefault
+                                  If d Is Nothing OrElse Not d.Visible Then Return
+                                  user.Stop()
+                                  shown = {d.lblVersion.Text, d.lblNewVersion.Text}
+                                  d.chkDisable.Checked = True
+                                  d.Button1.PerformClick()
+                              End Sub
+        Dim later As New Timer With {.Interval = 500}
+        AddHandler later.Tick, Sub()
+                                   later.Stop()
+                                   loopRuns = host.Visible
                                    host.Close()
                                End Sub
-        Ui.AnswerDialogs(Sub() Application.Run(host))
-        Assert.AreEqual({"2.0.0", "http://www.updates.example/maildaemon.auto/index.html"}, {gInfo.WebUpdateVersion, gInfo.WebUpdateUrl})
+        AddHandler host.Shown, Sub()
+                                   user.Start()
+                                   Ui.Invoke(f, "CheckWebUpdate", True)
+                                   later.Start()
+                               End Sub
+        Application.Run(host)
+        Assert.AreEqual({"1.0.0", "2.0.0"}, shown, "the update dialog shows both versions")
+        Assert.AreEqual("http://www.updates.example/maildaemon.auto/index.html", gInfo.WebUpdateUrl)
+        Assert.AreEqual("0", GetSetting(app, "Config", "WebUpdate"))
+        Assert.IsFalse(f.mnuHelpAutoCheck.Checked)
+        Assert.That(CDate(GetSetting(app, "Config", "LastCheck", "1/1/2000")), [Is].EqualTo(Now).Within(1).Minutes, "LastCheck is stored")
         Assert.IsFalse(File.Exists("c:\Examplesoft_MailDaemon.webupdate"), "the downloaded file is removed")
+        Assert.IsTrue(loopRuns, "the host window stays open and its message loop runs on")
     End Sub
 
     <Test>
