@@ -234,16 +234,6 @@ Public Class MainFormTests
         f.mnuHelpAutoCheck.Checked = True
         Dim shown As String() = Nothing, loopRuns As Boolean = False
         Dim host As New Form
-        ' The user ticks "Disable WebUpdate" and closes the dialog.
-        Dim user As New Timer With {.Interval = 300}
-        AddHandler user.Tick, Sub()
-                                  Dim d As Configuration_Manager_TRIAL.frmWebUpdate = Application.OpenForms.OfType(Of Configuration_Manager_TRIAL.frmWebUpdate).FirstOrDefault
-                                  If d Is Nothing OrElse Not d.Visible Then Return
-                                  user.Stop()
-                                  shown = {d.lblVersion.Text, d.lblNewVersion.Text}
-                                  d.chkDisable.Checked = True
-                                  d.Button1.PerformClick()
-                              End Sub
         Dim later As New Timer With {.Interval = 500}
         AddHandler later.Tick, Sub()
                                    later.Stop()
@@ -251,11 +241,19 @@ Public Class MainFormTests
                                    host.Close()
                                End Sub
         AddHandler host.Shown, Sub()
-                                   user.Start()
                                    Ui.Invoke(f, "CheckWebUpdate", True)
                                    later.Start()
                                End Sub
-        Application.Run(host)
+        ' The user ticks "Disable WebUpdate" and closes the dialog.
+        Using Ui.Every(Sub()
+                           Dim d As Configuration_Manager_TRIAL.frmWebUpdate = Application.OpenForms.OfType(Of Configuration_Manager_TRIAL.frmWebUpdate).FirstOrDefault
+                           If shown IsNot Nothing OrElse d Is Nothing OrElse Not d.Visible Then Return
+                           shown = {d.lblVersion.Text, d.lblNewVersion.Text}
+                           d.chkDisable.Checked = True
+                           d.Button1.PerformClick()
+                       End Sub)
+            Application.Run(host)
+        End Using
         Assert.AreEqual({"1.0.0", "2.0.0"}, shown, "the update dialog shows both versions")
         Assert.AreEqual("http://www.updates.example/maildaemon.auto/index.html", gInfo.WebUpdateUrl)
         Assert.AreEqual("0", GetSetting(app, "Config", "WebUpdate"))

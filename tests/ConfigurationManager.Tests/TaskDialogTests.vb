@@ -17,14 +17,6 @@ Public Class TaskDialogTests
         Return d
     End Function
 
-    ' Runs act every 300 ms on this thread, also inside the modal loops of the code under test.
-    Private Function Every(ByVal act As Action) As Timer
-        Dim t As New Timer With {.Interval = 300}
-        AddHandler t.Tick, Sub() act()
-        t.Start()
-        Return t
-    End Function
-
     Private Function Saved() As Task
         Return New Task With {.strName = "T", .strInboxOption = "FOLDER", .strInboxFolder = "\\p\Inbox]:[\\p\Inbox\A]:[",
             .intMarkAsRead = False, .intMove2Error = 1, .strErrorFolder = "\\p\Err", .strFilterSubject = "^Order",
