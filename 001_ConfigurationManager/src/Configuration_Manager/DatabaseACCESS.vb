@@ -117,6 +117,10 @@ Friend NotInheritable Class DatabaseACCESS
             lReadOpen2 = False
 			lLastTimeDuration = 0
 			Dim lStart As Date = Now()
+			If dbCon IsNot Nothing Then
+				lOpen = False
+				dbCon.Dispose()
+			End If
 			dbCon = New OdbcConnection(AddQueue(9518) & lMDB & AddQueue(9609))
 			dbCon.ConnectionTimeout = dbConnectTimeout
 			dbCon.Open()
