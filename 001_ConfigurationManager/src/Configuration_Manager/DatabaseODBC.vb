@@ -154,6 +154,7 @@ Friend NotInheritable Class DatabaseODBC
         Try
             ' Sikre ophævelse
             Me.lReadOpen = False
+            lOpen = False
             lLastTimeDuration = 0
 
             Dim dStarted As Date = Now
@@ -166,6 +167,11 @@ Friend NotInheritable Class DatabaseODBC
             If lPassword <> "" Then dbConnectionString &= "PWD=" & lPassword & ";"
             If lDatabase <> "" Then dbConnectionString &= "DATABASE=" & lDatabase & ";"
 
+            If dbCon IsNot Nothing Then
+                If dbRead IsNot Nothing AndAlso Not dbRead.IsClosed Then dbRead.Close()
+                If dbRead2 IsNot Nothing AndAlso Not dbRead2.IsClosed Then dbRead2.Close()
+                dbCon.Close()
+            End If
             dbCon = New OdbcConnection(dbConnectionString)
             dbCon.ConnectionTimeout = dbConnectTimeout
             dbCon.Open()
@@ -202,9 +208,9 @@ Friend NotInheritable Class DatabaseODBC
                 dbRead.Close()
             End If
 
-            ' The match is case-sensitive and looks anywhere in the text. Only uppercase keywords
-            ' take the ExecuteNonQuery path; everything else opens a reader.
-            If Regex.IsMatch(sqlQuery, "INSERT|UPDATE|DELETE|CREATE|REPLACE") Then
+            ' The match is case-sensitive and finds the keywords as whole words anywhere in the text.
+            ' Only uppercase keywords take the ExecuteNonQuery path; everything else opens a reader.
+            If Regex.IsMatch(sqlQuery, "\b(INSERT|UPDATE|DELETE|CREATE|REPLACE)\b") Then
                 ' isNonQuery and AffectedRecords are shared with Query2, so they reflect whichever
                 ' of the two ran last.
                 lIsNonquery = True
@@ -250,7 +256,7 @@ Friend NotInheritable Class DatabaseODBC
                 dbRead2.Close()
             End If
 
-            If Regex.IsMatch(sqlQuery, "INSERT|UPDATE|DELETE|CREATE|REPLACE") Then
+            If Regex.IsMatch(sqlQuery, "\b(INSERT|UPDATE|DELETE|CREATE|REPLACE)\b") Then
                 lIsNonquery = True
 
                 lAffectedRecords = cmdCommand.ExecuteNonQuery
