@@ -89,7 +89,7 @@ Partial Public Class frmMain
                     ' parts or text fails CInt and jumps to the cleanup at out.
                     Dim wVersion As Integer = (CInt(updVersion(0)) * 100000) + (CInt(updVersion(1)) * 1000) + (CInt(updVersion(2)) * 10) + CInt(updVersion(3))
 
-                    If wVersion > currentVersion Then
+                    If New Version(gInfo.WebUpdateVersion) > New Version(Application.ProductVersion) Then
                         frmWebUpdate.ShowDialog()
                         frmWebUpdate.Dispose()
                     ElseIf bForce = True Then
