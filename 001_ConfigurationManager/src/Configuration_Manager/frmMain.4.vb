@@ -223,6 +223,7 @@ Error_Renamed:
         gProfiles = LoadOutlookProfiles(Version)
 
         'populate profile drop-down
+        cmbProfile.Items.Clear()
         For I = 1 To gProfiles.Count
             cmbProfile.Items.Add(gProfiles.Item(I).ToString)
         Next
@@ -299,7 +300,7 @@ Error_Renamed:
         On Error Resume Next
 
         For I = 1 To Len(strName)
-            If InStr(1, strIllegal, LCase(Mid(strName, I, 1)), CompareMethod.Text) = 0 Then
+            If InStr(1, strIllegal, LCase(Mid(strName, I, 1)), CompareMethod.Text) > 0 Then
                 strTemp = Mid(strName, I, 1)
                 MsgBox("""" & strName & """ contains the illegal character: " & strTemp & "." & vbCrLf & vbCrLf & "Please retype using only the following characters:" & vbCrLf & vbCrLf & strIllegal, MsgBoxStyle.Exclamation, "Invalid Mailbox Name")
                 Return False
@@ -429,7 +430,7 @@ Error_Renamed:
         Entry.strName = Strr
         Entry.strMailbox = gActiveMailbox
         gTasks.Add(Entry)
-        gActiveTask = gTasks.Count - 1
+        gActiveTask = gTasks.Count
 
         'Populate list
         li.Text = Strr
