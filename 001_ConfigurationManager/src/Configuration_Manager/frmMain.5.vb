@@ -303,7 +303,9 @@ countskip:
         Dim myValue As Array
         With Me.lvStats
             Dim myKey As RegistryKey = My.Computer.Registry.LocalMachine
-            If myKey.OpenSubKey("Software\" & gInfo.Company & "\" & gInfo.ProductName & "\Statistics") Is Nothing Then 'do not translate
+            Dim statKey As RegistryKey = myKey.OpenSubKey("Software\" & gInfo.Company & "\" & gInfo.ProductName & "\Statistics") 'do not translate
+            If statKey IsNot Nothing Then statKey.Close()
+            If statKey Is Nothing Then
                 'no statistics
                 GoTo countskip
             End If
