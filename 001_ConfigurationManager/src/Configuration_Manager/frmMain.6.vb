@@ -545,6 +545,7 @@ ErrHandler:
                             txtLogviewer.SelectionStart = txtLogviewer.TextLength
                             txtLogviewer.ScrollToCaret()
                         End If
+                        fWatchLogfile.EnableRaisingEvents = chkAutoTail.Checked
                         LogInit()
                     Case Else
                         ' Leaving the log view turns off file watching, so the viewer is not
