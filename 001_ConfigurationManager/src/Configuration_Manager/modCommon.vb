@@ -144,7 +144,7 @@ Module modCommon
                                     .strForwardMailName = rs.Read2()("FORWARDTO") & ""
                                     .strForwardMailAddress = rs.Read2()("FORWARDADDRESS") & ""
 
-                                    .intDoNotify = rs.Read2()("NOTIFY")
+                                    If Not IsDBNull(rs.Read2()("NOTIFY")) Then .intDoNotify = rs.Read2()("NOTIFY")
                                     .strNotifyRecipients = rs.Read2()("NOTIFYRECIPIENTS") & ""
                                     .strNotifySubject = rs.Read2()("NOTIFYSUBJECT") & ""
                                     ' Every double-quote character in the stored text becomes a
@@ -384,6 +384,7 @@ Module modCommon
         ' This also returns True when the database could not be opened, after the message box.
         Return True
 ErrHandler:
+        rs.Close()
         Return False
     End Function
     ''' <summary>
