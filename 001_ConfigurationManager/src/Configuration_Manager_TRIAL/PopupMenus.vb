@@ -103,10 +103,10 @@ Module PopupMenus
         ' A failing step falls through to the next line, so the menu still shows and the handles
         ' are still released.
         On Error Resume Next
-        CapLockWasOn = False
+        CapLockWasOn = Control.IsKeyLocked(Keys.CapsLock)
 
-        ' Passing False asks for Caps Lock to be off. Nothing in this sub turns it back on.
-        ToggleCapsLock(CapLockWasOn)
+        ' Passing False asks for Caps Lock to be off. It is turned back on below if it was on.
+        ToggleCapsLock(False)
 
         ' Always true on entry, because the end of this sub destroys the menus. The menu is
         ' rebuilt on every call.
@@ -246,6 +246,8 @@ Module PopupMenus
             ' so a new token containing them must be escaped.
             SendKeys.Send(strReturn)
         End If
+
+        If CapLockWasOn Then ToggleCapsLock(True)
 
         '*** Destroy the pop-up menu and any sub-menus
         DestroyMenu(m_SenderInfo)
