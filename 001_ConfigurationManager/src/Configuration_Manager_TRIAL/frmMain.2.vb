@@ -77,9 +77,12 @@ Partial Public Class frmMain
 ' This is reached both by normal fall-through and on any error. It always closes the busy form and
 ' deletes the downloaded file.
 errorhandler:
+        Dim iError As Integer = Err.Number
+        Dim sError As String = Err.Description
         On Error Resume Next
 
         frmBusy.Dispose()
+        If bForce = True And iError <> 0 Then MessageBox.Show("The update check failed!" & vbCrLf & vbCrLf & sError, "Update Check", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         If IO.File.Exists("c:\" & gInfo.Company & "_" & gInfo.ProductNameShort & ".webupdate") Then IO.File.Delete("c:\" & gInfo.Company & "_" & gInfo.ProductNameShort & ".webupdate")
     End Sub
 
