@@ -210,6 +210,7 @@ ErrorHandler:
             Else
                 ' Answering No disposes the form instead of opening a writable second instance.
                 Dispose()
+                Exit Sub
             End If
         End If
         Me.Text = gInfo.Company & " - MailDaemon v" & Application.ProductVersion
@@ -279,9 +280,10 @@ ErrorHandler:
         Dim ProfileList As New Collection
         Try
             ' If Outlook has no profile key, an empty collection is returned.
-            If My.Computer.Registry.CurrentUser.OpenSubKey("SOFTWARE\Microsoft\Windows NT\CurrentVersion\Windows Messaging Subsystem\Profiles") IsNot Nothing Then
+            Dim rkProfiles As Microsoft.Win32.RegistryKey = My.Computer.Registry.CurrentUser.OpenSubKey("SOFTWARE\Microsoft\Windows NT\CurrentVersion\Windows Messaging Subsystem\Profiles")
+            If rkProfiles IsNot Nothing Then
                 Dim strProfile As String
-                Using rk As Microsoft.Win32.RegistryKey = My.Computer.Registry.CurrentUser.OpenSubKey("SOFTWARE\Microsoft\Windows NT\CurrentVersion\Windows Messaging Subsystem\Profiles")
+                Using rk As Microsoft.Win32.RegistryKey = rkProfiles
                     Dim strSubkeys() As String = rk.GetSubKeyNames
                     For Each strProfile In strSubkeys
                         ProfileList.Add(strProfile)
@@ -520,10 +522,11 @@ ErrorHandler:
         lvStats.Items.Clear()
 
         'Create Grid with Current Tasks (If they exist)
-        If My.Computer.Registry.LocalMachine.OpenSubKey("Software\" & gInfo.Company & "\" & gInfo.ProductName & "\Stats\Tasks") IsNot Nothing Then
+        Dim rkTasks As Microsoft.Win32.RegistryKey = My.Computer.Registry.LocalMachine.OpenSubKey("Software\" & gInfo.Company & "\" & gInfo.ProductName & "\Stats\Tasks")
+        If rkTasks IsNot Nothing Then
             Dim ColumnNames As Array
             Dim tmpColumn As String
-            With My.Computer.Registry.LocalMachine.OpenSubKey("Software\" & gInfo.Company & "\" & gInfo.ProductName & "\Stats\Tasks")
+            With rkTasks
                 ColumnNames = .GetSubKeyNames
                 For Each tmpColumn In ColumnNames
                     ' Stats subkey names hold two parts separated by ":", e.g. "Task1:Main" gives
@@ -540,6 +543,7 @@ ErrorHandler:
                     lvStats.Items.Add(tmpItem)
                 Next
             End With
+            rkTasks.Close()
         End If
         My.Computer.Registry.CurrentUser.Close()
 
