@@ -116,9 +116,8 @@ ErrOccured:
         Dim tasksList As Microsoft.Win32.RegistryKey
 
         ' A missing Stats\Tasks key means no statistics exist yet, and the grid is left as it is.
-        If My.Computer.Registry.LocalMachine.OpenSubKey("Software\" & gInfo.Company & "\" & gInfo.ProductName & "\Stats\Tasks") Is Nothing Then Exit Sub
-
         tasksList = My.Computer.Registry.LocalMachine.OpenSubKey("Software\" & gInfo.Company & "\" & gInfo.ProductName & "\Stats\Tasks")
+        If tasksList Is Nothing Then Exit Sub
 
         Using tasksList
             colTasks = tasksList.GetSubKeyNames
@@ -149,9 +148,8 @@ ErrOccured:
         Dim colTasks As Array
         Dim currentTask As String
 
-        If My.Computer.Registry.LocalMachine.OpenSubKey("Software\" & gInfo.Company & "\" & gInfo.ProductName & "\Stats\Tasks") Is Nothing Then Exit Sub
-
         tasksList = My.Computer.Registry.LocalMachine.OpenSubKey("Software\" & gInfo.Company & "\" & gInfo.ProductName & "\Stats\Tasks")
+        If tasksList Is Nothing Then Exit Sub
 
         Using tasksList
 
