@@ -128,6 +128,13 @@ Public Class TaskDialogTests
         r.txtRE.Text = "^Bob"
         Ui.Invoke(r, "cmdTest_Click", Nothing, EventArgs.Empty)
         Assert.AreEqual("False", r.txtResult.Text)
+        ' A pattern that does not parse shows the parser's message on both buttons.
+        r.txtRE.Text = "(Order"
+        For Each click As String In {"cmdTest_Click", "cmdReplace_Click"}
+            r.txtResult.Text = ""
+            Ui.Invoke(r, click, Nothing, EventArgs.Empty)
+            StringAssert.Contains("(Order", r.txtResult.Text)
+        Next
     End Sub
 
     <Test>
