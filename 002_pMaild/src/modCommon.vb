@@ -20,11 +20,12 @@ Module modCommon
         ' whatever they already held.
         If IO.File.Exists(gInfo.Database) = False Then Exit Sub
         Dim g As Object = Nothing
+        Dim h As Object = Nothing
         Try
             ' Missing columns are added before anything is read. Otherwise reading a newer column
             ' such as WordPath or ICTVsite from an older database would throw, and the load would
             ' stop in the Catch below.
-            CheckUpdateDatabase()
+            If Not CheckUpdateDatabase() Then IO.File.AppendAllText(gErrorFile, "<Database schema update failed." & vbCrLf)
 
             ' g is declared as Object, so Open, Query, Read and Close are late bound.
             g = New DatabaseACCESS
@@ -74,6 +75,7 @@ Module modCommon
 
                 ' Read Mailboxes
                 Dim m As Mailbox
+                gMailboxes.Clear()
                 ' This entry is written only when Query returns False, together with the
                 ' database's error message.
                 If g.Query("Select * from tblMailboxes") Then
@@ -96,17 +98,21 @@ Module modCommon
                 ' gTasks is emptied so that a reload replaces the task list instead of appending
                 ' to it.
                 gTasks.Clear()
-                If g.Query("Select * from tblTasks") Then
-                    While g.Read.Read
+                h = New DatabaseACCESS
+                h.Database = gInfo.Database
+                If h.Open AndAlso h.Query("Select * from tblTasks") Then
+                    While h.Read.Read
                         t = New Task
                         With t
-                            .strName = g.Read("Name") & ""
+                            .strName = h.Read("Name") & ""
                             ' Single quotes in the task name are doubled to keep the SQL literal
-                            ' intact, so O'Brien becomes O''Brien. This query runs on the same g
-                            ' object as the tblTasks query above, so g.Read now refers to the
+                            ' intact, so O'Brien becomes O''Brien. This query runs on g, while
+                            ' the tblTasks rows are read through h, so g.Read refers to the
                             ' subtask rows.
                             If g.Query("Select * from tblSubtasks Where TaskName='" & Replace(t.strName, "'", "''") & "'") Then
                                 While g.Read.Read
+                                    t = New Task With {.strName = t.strName}
+                                    With t
                                     .intEnabled = g.Read("Enabled") ' "Enabled" 'Enabled
                                     .strErrorFolder = g.Read("ErrorFolder") & ""  'ErrorFolder
                                     .intMove2Error = g.Read("Move2Error")  'Move2Error
@@ -189,6 +195,7 @@ Module modCommon
 
 
                                     End If
+                                    End With
                                     ' The task is added once for every matching subtask row.
                                     gTasks.Add(t)
                                 End While
@@ -198,7 +205,7 @@ Module modCommon
                         End With
                     End While
                 Else
-                    IO.File.AppendAllText(gErrorFile, "< No Tasks, please check. >" & g.ErrorMessage & vbCrLf)
+                    IO.File.AppendAllText(gErrorFile, "< No Tasks, please check. >" & h.ErrorMessage & vbCrLf)
                 End If
             Else
                 ' A database that exists but cannot be opened is reported in a message box, not in
@@ -211,6 +218,7 @@ Module modCommon
             ' the failing read is skipped.
             IO.File.AppendAllText(gErrorFile, "<Configuration load failed. " & ex.Message & vbCrLf)
         Finally
+            If h IsNot Nothing Then h.Close()
             g.Close()
         End Try
     End Sub
@@ -406,6 +414,7 @@ Module modCommon
         f.Close()
         Return True
 FUNC_ERROR:
+        If f IsNot Nothing Then f.Close()
         Return False
     End Function
 
