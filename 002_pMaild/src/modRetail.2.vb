@@ -8,7 +8,7 @@ Partial Module modRetail
     ''' </summary>
     Friend Function ExecuteTask() As Boolean
 
-        Dim oMsg As Outlook.MailItem = Nothing
+        Dim oMsg As Object = Nothing
         Dim sFolders() As String
         Dim lMsg As Integer = 0
         Dim dteMsg As Date
@@ -68,10 +68,10 @@ Partial Module modRetail
                 ' set current folder
                 gCurrentFolder = tmpResults(j)
 
-' Each handled message sends control back here, so the folder is looked up again and its Items are
-' walked from the start; moving, deleting or copying items inside a For Each would otherwise
-' change the collection being walked. A pass that handles nothing reaches Exit While, so passes
-' end only once no message in the folder still passes the filters.
+' Each handled message that Notify or MoveTo may have moved or deleted sends control back here, so
+' the folder is looked up again and its Items are walked from the start; moving, deleting or
+' copying items inside a For Each would otherwise change the collection being walked. A pass that
+' restarts nothing reaches Exit While, so passes end once no handled message has left the folder.
 SkipDir:
                 'loop through new mails
                 While True
@@ -404,7 +404,7 @@ SkipDir:
                                                             End If
                                                         End If
 
-                                                        oMsg = CType(.Copy(), Outlook.MailItem)
+                                                        oMsg = .Copy()
 
                                                         ' MarkAsUnread set marks the item as read (UnRead =
                                                         ' False), here and in the move and mark steps below.
@@ -737,14 +737,14 @@ SkipDir:
                                             ' The stored counter is converted to Short before
                                             ' adding 1, so a value above 32767 raises an error and
                                             ' sends the task to the error handler.
-                                            My.Computer.Registry.SetValue(CRKEY_USER_CONFIG & gInfo.Company & BACKSLASH & gInfo.ProductNameShort & CRKEY_USER_COUNTERS, CRKEY_USER_PROCESSED & gActiveMailbox & MSGTEXT_MATCH & gTasks(gActiveTask).Name, CType(CType(My.Computer.Registry.GetValue(CRKEY_USER_CONFIG & gInfo.Company & BACKSLASH & gInfo.ProductName & CRKEY_USER_COUNTERS, CRKEY_USER_PROCESSED & gActiveMailbox & MSGTEXT_MATCH & gTasks(gActiveTask).Name, CRKEY_VALUE_DEFAULT), Short) + 1, String))
+                                            My.Computer.Registry.SetValue(CRKEY_USER_CONFIG & gInfo.Company & BACKSLASH & gInfo.ProductNameShort & CRKEY_USER_COUNTERS, CRKEY_USER_PROCESSED & gActiveMailbox & MSGTEXT_MATCH & gTasks(gActiveTask).Name, CType(CType(My.Computer.Registry.GetValue(CRKEY_USER_CONFIG & gInfo.Company & BACKSLASH & gInfo.ProductNameShort & CRKEY_USER_COUNTERS, CRKEY_USER_PROCESSED & gActiveMailbox & MSGTEXT_MATCH & gTasks(gActiveTask).Name, CRKEY_VALUE_DEFAULT), Short) + 1, String))
 
                                             If gInfo.VerboseLogging Then LogMessage("Registry entries updated", LOGINFOSTYLE)
 
                                             ' Restarts the folder scan instead of continuing the
-                                            ' For Each, because this message may just have been
+                                            ' For Each when this message may just have been
                                             ' moved or deleted.
-                                            GoTo SkipDir
+                                            If gTasks(gActiveTask).Notify Or gTasks(gActiveTask).MoveTo Then GoTo SkipDir
 
                                         End If
 
@@ -770,7 +770,7 @@ SkipDir:
             If Not (gRunning) Then Exit For
         Next
 
-        ' The database is closed only at this exit and at JumpErrorMove below.
+        ' The database is closed at this exit, on the retry wait and at JumpErrorMove below.
         If gInfo.Log2Database Then
             dblogDatabase.Close()
         End If
@@ -809,6 +809,10 @@ SkipProcess:
             If gRetry <= CShort(My.Computer.Registry.GetValue(CRKEY_USER_CONFIG & gInfo.Company & BACKSLASH & gInfo.ProductNameShort, CRKEY_USER_RETRYCOUNT, CRKEY_VALUE_MAXRETRYCOUNT)) Then
                 LogMessage(MSGTEXT_ERRORCRASH & gRetry.ToString & "/" & My.Computer.Registry.GetValue(CRKEY_USER_CONFIG & gInfo.Company & BACKSLASH & gInfo.ProductNameShort, CRKEY_USER_RETRYCOUNT, CRKEY_VALUE_MAXRETRYCOUNT) & MSGTEXT_DELAY, LOGINFOSTYLE)
                 System.Threading.Thread.Sleep(60000)
+
+                If gInfo.Log2Database Then
+                    dblogDatabase.Close()
+                End If
 
                 Exit Function
             End If
