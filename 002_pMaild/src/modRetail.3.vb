@@ -83,9 +83,10 @@ Partial Module modRetail
                             mailBodyhtml = mailBodyhtml & "<li>format(s) du(des) fichier(s) non pris en charge:</li>"
                             bDisplayFormat = True
                         End If
-                        mailBodyhtml &= safeMail.Attachments(iCount).FileName & "</li>"
+                        mailBodyhtml &= "<li>" & System.Net.WebUtility.HtmlEncode(safeMail.Attachments(iCount).FileName) & "</li>"
                     End If
                 Next iCount
+                mailBodyhtml &= "</ul>"
             End If
 
             ' clean up
