@@ -149,6 +149,7 @@ Partial Module modRetail
 
     Private Function CreateICTVxml(ByVal strOutputfile As String, ByVal strFileFormat As String, ByVal strUserFilename As String, ByVal strICTVfilename As String, ByVal strLength As String, ByVal strBody As String, ByVal strVersion As String) As Boolean
         Dim xml As XmlTextWriter
+        Dim creationTime As DateTime = DateTime.Now
 
         Try
             ' Encoding.Default is the system ANSI code page, and the XML declaration names it.
@@ -208,12 +209,12 @@ Partial Module modRetail
                     .WriteStartElement("Document_datumcreatie")
                     ' Day and month are padded to two digits and the year follows, in
                     ' day-month-year order.
-                    .WriteString(DateTime.Now.Day.ToString.PadLeft(2, "0"c) & "-" & DateTime.Now.Month.ToString.PadLeft(2, "0"c) & "-" & DateTime.Now.Year.ToString())
+                    .WriteString(creationTime.Day.ToString.PadLeft(2, "0"c) & "-" & creationTime.Month.ToString.PadLeft(2, "0"c) & "-" & creationTime.Year.ToString())
                     .WriteEndElement()
 
                     .WriteStartElement("Document_tijdcreatie")
                     ' Uses the 24-hour clock, so 9:07 gives "09:07".
-                    .WriteString(DateTime.Now.Hour.ToString.PadLeft(2, "0"c) & ":" & DateTime.Now.Minute.ToString.PadLeft(2, "0"c))
+                    .WriteString(creationTime.Hour.ToString.PadLeft(2, "0"c) & ":" & creationTime.Minute.ToString.PadLeft(2, "0"c))
                     .WriteEndElement()
 
 
