@@ -90,10 +90,10 @@ Partial Module modRetail
                     .WriteString(ReferenceDictionary.AddQueue(20844))
                     .WriteEndElement()
                     .WriteStartElement(ReferenceDictionary.AddQueue(20875))
-                    .WriteString(dtNow.Year.ToString & dtNow.Month.ToString.PadLeft(2, "0"c) & dtNow.Minute.ToString.PadLeft(2, "0"c))
+                    .WriteString(dtNow.Year.ToString & dtNow.Month.ToString.PadLeft(2, "0"c) & dtNow.Day.ToString.PadLeft(2, "0"c))
                     .WriteEndElement()
                     .WriteStartElement(ReferenceDictionary.AddQueue(20888))
-                    .WriteString(dtNow.Year.ToString & dtNow.Month.ToString.PadLeft(2, "0"c) & dtNow.Minute.ToString.PadLeft(2, "0"c) & dtNow.Second.ToString.PadLeft(2, "0"c) & dtNow.Millisecond.ToString.PadLeft(3, "0"c))
+                    .WriteString(dtNow.Year.ToString & dtNow.Month.ToString.PadLeft(2, "0"c) & dtNow.Day.ToString.PadLeft(2, "0"c) & dtNow.Hour.ToString.PadLeft(2, "0"c) & dtNow.Minute.ToString.PadLeft(2, "0"c) & dtNow.Second.ToString.PadLeft(2, "0"c) & dtNow.Millisecond.ToString.PadLeft(3, "0"c))
                     .WriteEndElement()
                     .WriteStartElement(ReferenceDictionary.AddQueue(20909))
                     .WriteAttributeString(ReferenceDictionary.AddQueue(20930), ReferenceDictionary.AddQueue(10730))
@@ -102,7 +102,7 @@ Partial Module modRetail
                     .WriteEndElement()
 
                     .WriteStartElement(ReferenceDictionary.AddQueue(20976))
-                    .WriteString(ReferenceDictionary.AddQueue(21009) & dtNow.Year.ToString & dtNow.Month.ToString.PadLeft(2, "0"c) & dtNow.Minute.ToString.PadLeft(2, "0"c) & ReferenceDictionary.AddQueue(14391) & dtNow.Year.ToString & dtNow.Month.ToString.PadLeft(2, "0"c) & dtNow.Minute.ToString.PadLeft(2, "0"c) & dtNow.Second.ToString.PadLeft(2, "0"c) & dtNow.Millisecond.ToString.PadLeft(3, "0"c) & ReferenceDictionary.AddQueue(21064))
+                    .WriteString(ReferenceDictionary.AddQueue(21009) & dtNow.Year.ToString & dtNow.Month.ToString.PadLeft(2, "0"c) & dtNow.Day.ToString.PadLeft(2, "0"c) & ReferenceDictionary.AddQueue(14391) & dtNow.Year.ToString & dtNow.Month.ToString.PadLeft(2, "0"c) & dtNow.Day.ToString.PadLeft(2, "0"c) & dtNow.Hour.ToString.PadLeft(2, "0"c) & dtNow.Minute.ToString.PadLeft(2, "0"c) & dtNow.Second.ToString.PadLeft(2, "0"c) & dtNow.Millisecond.ToString.PadLeft(3, "0"c) & ReferenceDictionary.AddQueue(21064))
                     .WriteEndElement()
                     .WriteEndElement()
 
