@@ -197,6 +197,7 @@ L0:
         Dim bFilterPass As Boolean
         Dim roFilters As RegexOptions
         Dim dtReceivedTime As DateTime
+        Dim strMsgSubject As String
         ' A truthy intFiltersCS makes all four filter patterns case sensitive.
         If gTasks.Item(gActiveTask).intFiltersCS Then
             roFilters = RegexOptions.None
@@ -232,10 +233,10 @@ L0:
         For i = 0 To arrSourceFolders.Length - 1
             If arrSourceFolders(i) <> "" Then
                 gCurrentFolder = arrSourceFolders(i)
-' After every processed message the code jumps back here, reads the folder again and restarts the
-' For Each from the first item, because moving or deleting a message changes the Items collection
-' being enumerated. Progress depends on each processed message leaving the scan: it is moved,
-' deleted, or marked read when only unread mail is taken.
+' After every processed message that is moved or deleted the code jumps back here, reads the folder
+' again and restarts the For Each from the first item, because moving or deleting a message changes
+' the Items collection being enumerated. A processed message that stays in the folder is passed
+' over and the scan continues with the next item.
 FolderLoop:
                 oFldr = Nothing
                 If gTasks.Item(gActiveTask).strInboxOption = "DEFAULT" Then
@@ -246,6 +247,9 @@ FolderLoop:
                     ' remaining source folders unscanned.
                     If Not SearchFolders(oNs.Folders, gCurrentFolder, False, False) Then
                         LogMessage(">>> ERROR: Outlook folder [" & gCurrentFolder & "] not found! Aborting Task!", "E")
+                        If gInfo.Log2Database Then
+                            dblogDatabase.Close()
+                        End If
                         Return True
                     End If
                 End If
@@ -321,8 +325,10 @@ FolderLoop:
                                     Else
                                         If TypeOf oMessage Is Outlook.MailItem Then
                                             LogMessage("[" & gActiveMailbox & "]::[" & gTasks.Item(gActiveTask).strName & "]:[" & safeMail.SenderName & "] " & oMessage.Subject & " (" & oMessage.ReceivedTime.ToString & ")", "N")
+                                            dtReceivedTime = oMessage.ReceivedTime
                                         Else
                                             LogMessage("[" & gActiveMailbox & "]::[" & gTasks.Item(gActiveTask).strName & "]:[" & safeMail.SenderName & "] " & oMessage.Subject, "N")
+                                            dtReceivedTime = System.DateTime.Now
                                         End If
                                     End If
 
@@ -608,24 +614,26 @@ FolderLoop:
                                                 LogMessage("   > Assigned category [" & gTasks.Item(gActiveTask).strMoveCategory & "]", "N")
                                             End If
                                         End If
+                                        strMsgSubject = oMessage.Subject
                                         oMessage.Move(OutputFldr)
                                         If gInfo.VerboseLogging Then
                                             LogMessage("   > Message moved", "N")
                                         End If
                                         If gInfo.Log2Database Then
-                                            LogDatabase("MOVE", safeMail.SenderName, safeMail.SenderEmailAddress, oMessage.Subject, safeMail.Attachments.Count, 0, dtReceivedTime)
+                                            LogDatabase("MOVE", safeMail.SenderName, safeMail.SenderEmailAddress, strMsgSubject, safeMail.Attachments.Count, 0, dtReceivedTime)
                                         End If
                                     End If
 
                                     ' Delete runs only when there is no move. When both are set,
                                     ' the move wins and the message is kept.
                                     If gTasks.Item(gActiveTask).intAutoDeleteMessage And Not gTasks.Item(gActiveTask).intDoMove Then
+                                        strMsgSubject = oMessage.Subject
                                         oMessage.Delete()
                                         If gInfo.VerboseLogging Then
                                             LogMessage("   > Deleted message", "N")
                                         End If
                                         If gInfo.Log2Database Then
-                                            LogDatabase("DELETE", safeMail.SenderName, safeMail.SenderEmailAddress, oMessage.Subject, safeMail.Attachments.Count, 0, dtReceivedTime)
+                                            LogDatabase("DELETE", safeMail.SenderName, safeMail.SenderEmailAddress, strMsgSubject, safeMail.Attachments.Count, 0, dtReceivedTime)
                                         End If
                                     End If
 
@@ -647,14 +655,15 @@ FolderLoop:
                                     ' This writes under HKEY_LOCAL_MACHINE, which needs write
                                     ' access to that hive for the service account.
                                     My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\Software\" & gInfo.Company & "\" & gInfo.ProductNameShort & "\Stats\Tasks\" & gActiveMailbox & ":" & gTasks.Item(gActiveTask).strName, "Processed", gTasks.Item(gActiveTask).intProcessed.ToString)
-                                    ' The stored total is converted to Short, so once it reaches
-                                    ' 32768 the conversion overflows and the task takes the error
-                                    ' path.
-                                    My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\Software\" & gInfo.Company & "\" & gInfo.ProductNameShort & "\Stats", "Total:" & gActiveMailbox & ":" & gTasks.Item(gActiveTask).strName, CStr(CType(My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\Software\" & gInfo.Company & "\" & gInfo.ProductNameShort & "\Stats", "Total:" & gActiveMailbox & ":" & gTasks.Item(gActiveTask).strName, "0"), Short) + 1))
+                                    ' The stored total is converted to Integer before it is
+                                    ' incremented.
+                                    My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\Software\" & gInfo.Company & "\" & gInfo.ProductNameShort & "\Stats", "Total:" & gActiveMailbox & ":" & gTasks.Item(gActiveTask).strName, CStr(CType(My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\Software\" & gInfo.Company & "\" & gInfo.ProductNameShort & "\Stats", "Total:" & gActiveMailbox & ":" & gTasks.Item(gActiveTask).strName, "0"), Integer) + 1))
                                     If gInfo.VerboseLogging Then
                                         LogMessage("   Done", "N")
                                     End If
-                                    GoTo FolderLoop
+                                    If gTasks.Item(gActiveTask).intDoMove Or gTasks.Item(gActiveTask).intAutoDeleteMessage Then
+                                        GoTo FolderLoop
+                                    End If
                                 End If
                             End If
                         End With

@@ -201,6 +201,20 @@ Public Class ProcessingTests
         Assert.AreEqual({"b.mail", "c.mail"}, Directory.GetFiles(Inbox).Select(AddressOf Path.GetFileName).OrderBy(Function(f) f).ToArray)
     End Sub
 
+    ''' <summary>A task that leaves mail in place and takes read mail too handles each message once.</summary>
+    <Test, Timeout(60000)>
+    Public Sub MailLeftInPlaceIsHandledOnceAndTheTotalCountsPast32767()
+        NewTask().intUnreadMailOnly = False
+        Dim stats As String = "HKEY_LOCAL_MACHINE\Software\Examplesoft\MailDaemon\Stats"
+        Microsoft.Win32.Registry.SetValue(stats, "Total:Main:T", "32767")
+        ' As in the running daemon, the scan goes on past a message while gRunning is set.
+        gRunning = True
+        Run()
+        gRunning = False
+        Assert.AreEqual(2, Text.RegularExpressions.Regex.Matches(Log(), "\[Main\]::\[T\]:").Count, "Ann's two messages")
+        Assert.AreEqual("32769", Microsoft.Win32.Registry.GetValue(stats, "Total:Main:T", ""))
+    End Sub
+
     ''' <summary>A failing step takes the error path, which waits a minute before it returns.</summary>
     <Test, Timeout(120000)>
     Public Sub FailingStepMovesTheMessageToTheErrorFolderAndCountsTheError()
