@@ -29,7 +29,7 @@ Module modCommon
             Dim oMailbox As Mailbox
 
             'check for update actions
-            CheckUpdateDatabase()
+            If Not CheckUpdateDatabase() Then IO.File.AppendAllText(gInfo.logfile, " --- Database update failed." & vbNewLine)
 
             'open table
             rs = New DatabaseACCESS
@@ -69,6 +69,7 @@ Module modCommon
                 End If
 
                 'get all mailboxes
+                gMailboxes.Clear()
                 If rs.Query(gInfo.BoxTable) Then
                     Do While rs.Read.Read
                         oMailbox = New Mailbox
@@ -92,11 +93,11 @@ Module modCommon
                         ' "Daily" is read from [DailyOptions]. The second reader lets this run
                         ' while the task list reader is still open.
                         If rs.Query2("SELECT * FROM [" & oTask.strName & "Options]") Then
-                            ' gTasks.Add runs once per options row with the same oTask instance.
-                            ' An options table with several rows adds that one object several
-                            ' times, all holding the last row's values. A task whose options table
-                            ' has no rows is never added.
+                            ' gTasks.Add runs once per options row, each row as its own task
+                            ' under the task's name. A task whose options table has no rows is
+                            ' never added.
                             Do While rs.Read2.Read
+                                oTask = New Task With {.strName = oTask.strName}
                                 With oTask
                                     'New in task mode
                                     .intEnabled = rs.Read2()("ENABLED")
