@@ -680,13 +680,14 @@ SkipDir:
                                                 ' After the move the original is no longer in the
                                                 ' scanned folder, so the rescan started below does
                                                 ' not meet it again.
+                                                Dim strMsgSubject As String = .Subject
                                                 .Move(OutputFldr)
 
                                                 If gInfo.VerboseLogging Then
                                                     LogMessage(MSGHEAD_LABEL_INFO & OutputStart & MSGTEXT_MOVED, LOGINFOSTYLE)
                                                 End If
                                                 If gInfo.Log2Database Then
-                                                    LogDatabase(ACTION_MOVE, iSender, iAddress, .Subject, safeMail.Attachments.Count, 0, dteMsg)
+                                                    LogDatabase(ACTION_MOVE, iSender, iAddress, strMsgSubject, safeMail.Attachments.Count, 0, dteMsg)
                                                 End If
 
                                             End If
@@ -734,10 +735,9 @@ SkipDir:
                                             gTasks(gActiveTask).ProcessCount += 1
 
                                             My.Computer.Registry.SetValue(CRKEY_USER_CONFIG & gInfo.Company & BACKSLASH & gInfo.ProductNameShort & CRKEY_USER_STATS & gActiveMailbox & MSGTEXT_MATCH & gTasks(gActiveTask).Name, CRKEY_USER_TASKCOUNT, gTasks(gActiveTask).ProcessCount.ToString)
-                                            ' The stored counter is converted to Short before
-                                            ' adding 1, so a value above 32767 raises an error and
-                                            ' sends the task to the error handler.
-                                            My.Computer.Registry.SetValue(CRKEY_USER_CONFIG & gInfo.Company & BACKSLASH & gInfo.ProductNameShort & CRKEY_USER_COUNTERS, CRKEY_USER_PROCESSED & gActiveMailbox & MSGTEXT_MATCH & gTasks(gActiveTask).Name, CType(CType(My.Computer.Registry.GetValue(CRKEY_USER_CONFIG & gInfo.Company & BACKSLASH & gInfo.ProductNameShort & CRKEY_USER_COUNTERS, CRKEY_USER_PROCESSED & gActiveMailbox & MSGTEXT_MATCH & gTasks(gActiveTask).Name, CRKEY_VALUE_DEFAULT), Short) + 1, String))
+                                            ' The stored counter is converted to Integer before
+                                            ' adding 1.
+                                            My.Computer.Registry.SetValue(CRKEY_USER_CONFIG & gInfo.Company & BACKSLASH & gInfo.ProductNameShort & CRKEY_USER_COUNTERS, CRKEY_USER_PROCESSED & gActiveMailbox & MSGTEXT_MATCH & gTasks(gActiveTask).Name, CType(CType(My.Computer.Registry.GetValue(CRKEY_USER_CONFIG & gInfo.Company & BACKSLASH & gInfo.ProductNameShort & CRKEY_USER_COUNTERS, CRKEY_USER_PROCESSED & gActiveMailbox & MSGTEXT_MATCH & gTasks(gActiveTask).Name, CRKEY_VALUE_DEFAULT), Integer) + 1, String))
 
                                             If gInfo.VerboseLogging Then LogMessage("Registry entries updated", LOGINFOSTYLE)
 
