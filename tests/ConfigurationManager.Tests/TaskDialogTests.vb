@@ -2,7 +2,7 @@ Imports Configuration_Manager_TRIAL
 Imports Task = Configuration_Manager.Task
 
 ''' <summary>
-''' The task dialog (job 8), its regular-expression test (job 9) and placeholder menus (job 10),
+''' The task dialog, its regular-expression test and placeholder menus,
 ''' driven through their own handlers; modal steps are answered from a timer on the UI thread.
 ''' </summary>
 <TestFixture>
