@@ -1,6 +1,0 @@
-Namespace Configuration_Manager_TRIAL
-Partial Class frmTaskProperties
-    Inherits System.Windows.Forms.Form
-
-End Class
-End Namespace
