@@ -389,7 +389,7 @@ countskip:
         With srvList
             ' "." means the local machine.
             .MachineName = "."
-            .ServiceName = "Alerter" 'do not translate
+            .ServiceName = "MailDaemon" 'do not translate
         End With
         ' The menu caption decides the action, so it must match these strings exactly, including
         ' the ampersand.
