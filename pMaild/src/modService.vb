@@ -471,9 +471,8 @@ ErrHandler:
     End Function
 
     ''' <summary>
-    ''' The return value reflects only building the message: an invalid address gives False.
-    ''' Delivery failures on either server still return True. When the primary fails and no
-    ''' SMTP2server is set, nothing is logged.
+    ''' False when the message cannot be built (an invalid address) or neither server delivers it.
+    ''' When the primary fails and no SMTP2server is set, nothing is logged.
     ''' </summary>
     Friend Function SendMessageSMTP(ByVal strFromName As String, ByVal strFromAddress As String, ByVal strRecipients As String, ByVal strSubject As String, ByVal strMessage As String, ByVal cAttachments As Collection) As Boolean
 
@@ -533,10 +532,10 @@ ErrHandler:
                             ' seconds.
                             mailClient.Timeout = 60000
                             mailClient.DeliveryMethod = Net.Mail.SmtpDeliveryMethod.Network
-                            mailClient.EnableSsl = False
+                            mailClient.EnableSsl = (gInfo.SMTP1username <> "")
 
                             ' An empty user name sends with the service account's default
-                            ' credentials.
+                            ' credentials; a user name and password are only sent over TLS.
                             If gInfo.SMTP1username <> "" Then
                                 mailCredentials = New System.Net.NetworkCredential(gInfo.SMTP1username, gInfo.SMTP1password)
                                 mailClient.UseDefaultCredentials = False
@@ -551,6 +550,7 @@ ErrHandler:
 
                     Catch ex As Exception
 
+                        SendMessageSMTP = False
                         Try
 
                             If gInfo.SMTP2server <> "" Then
@@ -561,7 +561,7 @@ ErrHandler:
                                     mailClientT.Host = gInfo.SMTP2server
                                     mailClientT.Port = Integer.Parse(gInfo.SMTP2port)
                                     mailClientT.DeliveryMethod = Net.Mail.SmtpDeliveryMethod.Network
-                                    mailClientT.EnableSsl = False
+                                    mailClientT.EnableSsl = (gInfo.SMTP2username <> "")
                                     If gInfo.SMTP2username <> "" Then
                                         mailCredentials = New System.Net.NetworkCredential(gInfo.SMTP2username, gInfo.SMTP2password)
                                         mailClientT.UseDefaultCredentials = False
@@ -571,6 +571,7 @@ ErrHandler:
                                     End If
 
                                     mailClientT.Send(message)
+                                    SendMessageSMTP = True
 
                                 End Using
 
